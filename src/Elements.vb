@@ -302,18 +302,18 @@ Partial Public Class Elements
                         ' The variable names do not follow the drawing positions. bImgmiddleTop
                         ' holds the _lt corner, bImgBottom holds _t and is tiled along the top
                         ' edge, and bImgTop holds _b and is tiled along the bottom edge.
-                        bImgmiddleTop = Image.FromFile(FormMain.PathConfigure & "\" & value & "_lt.bmp")
-                        bImgTop = Image.FromFile(FormMain.PathConfigure & "\" & value & "_b.bmp")
-                        bImgLeft = Image.FromFile(FormMain.PathConfigure & "\" & value & "_l.bmp")
-                        bImgLeftBottom = Image.FromFile(FormMain.PathConfigure & "\" & value & "_lb.bmp")
-                        bImgRight = Image.FromFile(FormMain.PathConfigure & "\" & value & "_r.bmp")
-                        bImgRightBottom = Image.FromFile(FormMain.PathConfigure & "\" & value & "_rb.bmp")
-                        bImgRightTop = Image.FromFile(FormMain.PathConfigure & "\" & value & "_rt.bmp")
-                        bImgBottom = Image.FromFile(FormMain.PathConfigure & "\" & value & "_t.bmp")
+                        bImgmiddleTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_lt.bmp"))
+                        bImgTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_b.bmp"))
+                        bImgLeft = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_l.bmp"))
+                        bImgLeftBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_lb.bmp"))
+                        bImgRight = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_r.bmp"))
+                        bImgRightBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_rb.bmp"))
+                        bImgRightTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_rt.bmp"))
+                        bImgBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_t.bmp"))
                         ' _back is not in the required list above, so it is loaded only when the
                         ' file exists.
                         If IO.File.Exists(FormMain.PathConfigure & "\" & value & "_back.bmp") Then
-                            bImgback = Image.FromFile(FormMain.PathConfigure & "\" & value & "_back.bmp")
+                            bImgback = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_back.bmp"))
                         End If
                         ' The bitmap is built at the element's current size, which is why the size
                         ' setter re-applies the texture after every resize.
@@ -417,9 +417,9 @@ Partial Public Class Elements
                             Exit Property
                         End If
                         Dim img_e As Image, img_h As Image, img_t As Image
-                        img_e = Image.FromFile(FormMain.PathConfigure & "\" & value & "_e.bmp")
-                        img_h = Image.FromFile(FormMain.PathConfigure & "\" & value & "_h.bmp")
-                        img_t = Image.FromFile(FormMain.PathConfigure & "\" & value & "_t.bmp")
+                        img_e = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_e.bmp"))
+                        img_h = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_h.bmp"))
+                        img_t = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_t.bmp"))
                         With VisElement.Tag
                             .img_e = img_e
                             .img_h = img_h
@@ -429,7 +429,7 @@ Partial Public Class Elements
                         ' child control when a texture is assigned.
                         VisElement.Controls(0).BackgroundImage = img_e
                     Else
-                        VisElement.BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\" & value & "_e.bmp")
+                        VisElement.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_e.bmp"))
                         CorrectSize(VisElement)
                     End If
                     Texture_ = value
@@ -448,7 +448,7 @@ Partial Public Class Elements
                     If need Then 'Назначем текстуру
                         ' SSpinNum and STrackBar override texture without calling this setter.
                         ' Among these classes, only SEditBox reaches this branch.
-                        SetTextureToLineElement(VisElement, Image.FromFile(FormMain.PathConfigure & "\" & value & "_b.bmp"), Image.FromFile(FormMain.PathConfigure & "\" & value & "_back.bmp"), Image.FromFile(FormMain.PathConfigure & "\" & value & "_e.bmp"))
+                        SetTextureToLineElement(VisElement, Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_b.bmp")), Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_back.bmp")), Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_e.bmp")))
                         Texture_ = value
                         CorrectSize(VisElement)
                         Exit Property
@@ -466,7 +466,7 @@ Partial Public Class Elements
                         End If
                     Next
                     If need Then 'Назначем текстуру
-                        Dim imB As Image = Image.FromFile(FormMain.PathConfigure & "\" & value & "_b.bmp"), imback As Image = Image.FromFile(FormMain.PathConfigure & "\" & value & "_back.bmp"), imE As Image = Image.FromFile(FormMain.PathConfigure & "\" & value & "_e.bmp")
+                        Dim imB As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_b.bmp")), imback As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_back.bmp")), imE As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_e.bmp"))
                         ' Orientation is read only here. Changing SFrameLine.orientation takes
                         ' effect the next time texture is assigned, for example by the size
                         ' setter.
@@ -494,7 +494,7 @@ Partial Public Class Elements
                     ' No existence check here: a missing .bmp makes Image.FromFile throw.
                     ' MaximumSize is locked to the image size, so the bar can never be larger than
                     ' its texture.
-                    Dim im As Image = Image.FromFile(FormMain.PathConfigure & "\" & value & ".bmp")
+                    Dim im As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & ".bmp"))
                     VisElement.ProgressTexture = im
                     VisElement.MaximumSize = im.Size
                     Texture_ = value
@@ -505,7 +505,7 @@ Partial Public Class Elements
                     If Not IO.File.Exists(susURL) Then
                         Exit Property
                     End If
-                    VisElement.BackgroundImage = Image.FromFile(susURL)
+                    VisElement.BackgroundImage = Image.FromFile(GdiPath(susURL))
                     ' The layout goes through None and Stretch and then back to the original value
                     ' il. The final layout is unchanged; each change only raises the control's
                     ' layout-change handling.
@@ -970,6 +970,39 @@ Partial Public Class Elements
     <TypeConverterAttribute(GetType(ExpandableObjectConverter))> _
     Partial Public Class SButton
         Inherits Elements
+
+        Public Sub New(ByVal id_name As String, ByVal owner As Object, ByVal pos As Point, ByVal IsRadio As Boolean)
+            ' A radio button is a RadioButton, which Functions.ModingRB skins; any other button is
+            ' a flat Button drawn by its texture.
+            If IsRadio Then
+                VisElement = New RadioButton
+            Else
+                VisElement = New Button
+                With VisElement
+                    .BackColor = Color.Transparent
+                    .BackgroundImageLayout = ImageLayout.Stretch
+                    .FlatStyle = FlatStyle.Flat
+                    .FlatAppearance.BorderSize = 0
+                    .FlatAppearance.MouseDownBackColor = Color.Transparent
+                    .FlatAppearance.MouseOverBackColor = Color.Transparent
+                End With
+            End If
+            name = id_name
+            point = pos
+            ' Tag is set before texture, because the texture setter reads Tag.ClassName.
+            VisElement.Tag = Me
+            texture = "ui_common\ui_button_ordinary"
+            FontName = "letterica16"
+            callbacks = "[BUTTON_CLICKED]"
+            TextColor = "255,255,255"
+            text = id_name
+            HotKey = "none"
+            soundclick = "none"
+            soundenter = "none"
+            owner.Controls.Add(VisElement)
+            Dim m As New Moving(owner)
+            m.add(VisElement)
+        End Sub
 #Region "Параметры текста"
         Private TextPos As Point
         <Category("Параметры текста")> _
@@ -1287,9 +1320,9 @@ Partial Public Class Elements
             owner.Controls.Add(VisElement)
             Dim path As String = FormMain.PathConfigure & IIf(FormMain.ProjectType <> "COP", "\ui_common\ui_checker_", "\ui_actor_multiplayer_game_menu\ui_inGame2_checkbox_")
 
-            img_e = Image.FromFile(path & "e.bmp")
-            img_h = Image.FromFile(path & "h.bmp")
-            img_t = Image.FromFile(path & "t.bmp")
+            img_e = Image.FromFile(GdiPath(path & "e.bmp"))
+            img_h = Image.FromFile(GdiPath(path & "h.bmp"))
+            img_t = Image.FromFile(GdiPath(path & "t.bmp"))
             VisElement.Tag = Me
             ' texture is assigned only after this call. The check box branch of the texture setter
             ' writes to VisElement.Controls(0), so that child must exist by then.
@@ -1430,6 +1463,33 @@ Partial Public Class Elements
     <TypeConverterAttribute(GetType(ExpandableObjectConverter))> _
     Public Class STabButton
         Inherits SButton
+
+        ''' <summary>
+        ''' owner is the tab control's control. The button's page is a Static just below the tab
+        ''' control, in the tab control's parent, and the new button is the active one.
+        ''' </summary>
+        Public Sub New(ByVal id_name As String, ByVal owner As Object, ByVal pos As Point)
+            MyBase.New(id_name, owner, pos, False)
+            TabControlObj = owner
+            tabform = FormMain.AddElement("Static", owner.Parent, New Point(owner.Left, owner.Top + owner.Height), False, owner)
+            tabform.ClassObj.ContextMenuStrip = FormMain.ContextMenuTabForm
+            tabform.size = New Size(owner.Width, tabform.size.Height)
+            pagename = "ispage_" & id_name
+            AddHandler CType(tabform.ClassObj, Control).LocationChanged, AddressOf tabform_LocationChanged
+            AddHandler CType(VisElement, Control).Click, AddressOf TabButton_Click
+            TabButton_Click(VisElement, EventArgs.Empty)
+        End Sub
+
+        Private Sub TabButton_Click(ByVal sender As Object, ByVal e As EventArgs)
+            For Each btn As Control In TabControlObj.Controls
+                If TypeOf btn.Tag Is STabButton AndAlso btn.Tag IsNot Me Then
+                    btn.Tag.active = False
+                    btn.Tag.tabform.ClassObj.Hide()
+                End If
+            Next
+            active = True
+            tabform.ClassObj.Show()
+        End Sub
 
         <Browsable(False)> Public Property tabform As SStatic
             Get
@@ -1589,9 +1649,9 @@ Partial Public Class Elements
             VisElement.Tag = Me
             Dim path As String = FormMain.PathConfigure & IIf(FormMain.ProjectType <> "COP", "\ui_common\ui_radio_", "\ui_actor_multiplayer_game_menu\ui_radio_")
 
-            img_e = Image.FromFile(path & "e.bmp")
-            img_h = Image.FromFile(path & "h.bmp")
-            img_t = Image.FromFile(path & "t.bmp")
+            img_e = Image.FromFile(GdiPath(path & "e.bmp"))
+            img_h = Image.FromFile(GdiPath(path & "h.bmp"))
+            img_t = Image.FromFile(GdiPath(path & "t.bmp"))
             Functions.ModingRB(VisElement)
         End Sub
         <Browsable(False)> Public Overrides Property size As System.Drawing.Size
@@ -1815,12 +1875,12 @@ Partial Public Class Elements
             Set(ByVal value As String)
                 ' The value is ignored: the spinner always uses the fixed ui_spiner parts, and the
                 ' getter always returns "none".
-                Dim img As Image = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_b.bmp")
-                Dim imback As Image = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_back.bmp")
-                Dim imE As Image = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_e.bmp")
+                Dim img As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_b.bmp"))
+                Dim imback As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_back.bmp"))
+                Dim imE As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_e.bmp"))
                 SetTextureToLineElement(VisElement, img, imback, imE)
-                Dim imbUp As Image = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_e.bmp")
-                Dim imbDown As Image = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_e.bmp")
+                Dim imbUp As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_e.bmp"))
+                Dim imbDown As Image = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_e.bmp"))
                 VisElement.UpButton.Location = New Point(VisElement.Width - imbUp.Width, 0)
                 VisElement.DownButton.Location = New Point(VisElement.Width - imbUp.Width, imbUp.Height)
                 VisElement.UpButton.BackgroundImage = imbUp
@@ -1879,16 +1939,16 @@ Partial Public Class Elements
             SpinValue = Value_ - AddingValue
         End Sub
         Private Sub UpButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            sender.BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_h.bmp")
+            sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_h.bmp"))
         End Sub
         Private Sub DownButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            sender.BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_h.bmp")
+            sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_h.bmp"))
         End Sub
         Private Sub UpButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            sender.BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_e.bmp")
+            sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_e.bmp"))
         End Sub
         Private Sub DownButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
-            sender.BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_e.bmp")
+            sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_e.bmp"))
         End Sub
 
         <Browsable(False)> Public Overrides Property text() As String
@@ -2118,7 +2178,7 @@ Partial Public Class Elements
             Set(ByVal value As String)
                 ' The value is ignored; the slider parts depend only on the project type.
                 Dim path As String = IIf(FormMain.ProjectType = "COP", "ui_actor_hint_wnd\ui_inGame2_opt_slider_bar", "ui_common\ui_slider_e")
-                SetTextureToLineElement(VisElement, Image.FromFile(FormMain.PathConfigure & "\" & path & "_b.bmp"), Image.FromFile(FormMain.PathConfigure & "\" & path & "_back.bmp"), Image.FromFile(FormMain.PathConfigure & "\" & path & "_e.bmp"))
+                SetTextureToLineElement(VisElement, Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & path & "_b.bmp")), Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & path & "_back.bmp")), Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & path & "_e.bmp")))
 
             End Set
         End Property
@@ -2209,7 +2269,7 @@ Partial Public Class Elements
             End Get
             Set(ByVal value As String)
                 Dim path As String = FormMain.PathConfigure & "\ui_actor_multiplayer_game_menu\ui_inGame2_combobox_linetext_"
-                SetTextureToLineElement(VisElement, Image.FromFile(path & "b.bmp"), Image.FromFile(path & "back.bmp"), Image.FromFile(path & "e.bmp"))
+                SetTextureToLineElement(VisElement, Image.FromFile(GdiPath(path & "b.bmp")), Image.FromFile(GdiPath(path & "back.bmp")), Image.FromFile(GdiPath(path & "e.bmp")))
                 ' Replaces the minimum that SetTextureToLineElement just set.
                 VisElement.MinimumSize = New Size(21, 20)
             End Set

@@ -1,4 +1,4 @@
-Imports System.Xml.Linq
+﻿Imports System.Xml.Linq
 Imports System.Collections
 Imports System.IO
 Imports System.IO.File
@@ -11,9 +11,6 @@ Imports WindowsApplication1.Variables
 Imports WindowsApplication1.Elements
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
-
-    Private Declare Auto Function RegisterHotKey Lib "user32" (ByVal hWnd As IntPtr, ByVal id As Integer, ByVal fsModifiers As Integer, ByVal vk As Integer) As Boolean
-    Private Declare Auto Function UnregisterHotKey Lib "user32" (ByVal hWnd As IntPtr, ByVal id As Integer) As Boolean
 
     ''' <summary>
     ''' elName must match one of the cases below, otherwise NewUIElement stays unset. The element's

@@ -15,7 +15,7 @@ Public Class TrackBar
         ' the constructor then fails.
         Polzunok = New PictureBox With {.BackColor = Color.Transparent, _
                             .Size = New Size(24, 17), _
-                            .Location = New Point(0, 0), .BackgroundImage = Image.FromFile(FormMain.PathConfigure & "\" & IIf(FormMain.ProjectType = "COP", "ui_actor_hint_wnd\ui_inGame2_opt_slider_box", "ui_common\ui_slider_button") & "_e.bmp")}
+                            .Location = New Point(0, 0), .BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & IIf(FormMain.ProjectType = "COP", "ui_actor_hint_wnd\ui_inGame2_opt_slider_box", "ui_common\ui_slider_button") & "_e.bmp"))}
         Me.Controls.Add(Polzunok)
         Me.Size = New Size(100, 21)
         Me.MaximumSize = New Size(5000, 23)

@@ -32,6 +32,13 @@ Module Functions
         Return Application.StartupPath & "\" & path
     End Function
 
+    ''' <summary>
+    ''' GDI+ takes a path as it is, so the "\" joins become the machine's own separator.
+    ''' </summary>
+    Function GdiPath(ByVal path As String) As String
+        Return path.Replace("\"c, IO.Path.DirectorySeparatorChar)
+    End Function
+
     Function BoolToNum(ByVal bool As Boolean) As Integer
         Return CInt(IIf(bool = True, 1, 0))
     End Function

@@ -1,0 +1,3 @@
+Public Class AboutBox1
+    Inherits Form
+End Class

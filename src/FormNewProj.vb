@@ -1,0 +1,3 @@
+Public Class FormNewProj
+    Inherits Form
+End Class

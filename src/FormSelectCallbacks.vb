@@ -1,0 +1,5 @@
+Public Class FormSelectCallbacks
+    Inherits Form
+    Public SelectedValue As String
+    Friend WithEvents CheckedListBox1 As New CheckedListBox
+End Class

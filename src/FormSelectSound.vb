@@ -1,0 +1,4 @@
+Public Class FormSelectSound
+    Inherits Form
+    Public SelectedValue As String
+End Class
