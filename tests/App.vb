@@ -1,0 +1,68 @@
+Imports System.Reflection
+
+''' <summary>
+''' The program as the tests drive it: its own default FormMain, shown once, and its private
+''' members reached by name.
+''' </summary>
+Public Module App
+    Public ReadOnly Property Main As FormMain
+        Get
+            Dim f As FormMain = Global.WindowsApplication1.My.MyProject.Forms.FormMain
+            If Not f.Visible Then
+                f.Show()
+                Pump()
+            End If
+            Return f
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Lets queued window messages, timers and Shown run.
+    ''' </summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 100)
+        Dim until As Date = Date.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop While Date.Now < until
+    End Sub
+
+    ''' <summary>
+    ''' Calls a member of target by name, private ones included.
+    ''' </summary>
+    Public Function [Call](ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim m As MethodInfo = target.GetType().GetMethods(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Return m.Invoke(target, args)
+    End Function
+
+    Public Function Field(ByVal target As Object, ByVal name As String) As Object
+        Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(target)
+    End Function
+
+    ''' <summary>
+    ''' Marks every help tip of the output's data\settings.xml as already shown, so the steps
+    ''' of a test raise no tip.
+    ''' </summary>
+    Public Sub SilenceTips()
+        Dim path As String = MePath("data\settings.xml")
+        Dim doc As XDocument = XDocument.Load(path)
+        For Each tip In doc.Root.Element("help").Elements()
+            tip.Value = "False"
+        Next
+        doc.Save(path)
+    End Sub
+
+    ''' <summary>
+    ''' Closes any open project without saving it and creates a new one of the given edition on
+    ''' its default configuration, as FormNewProj's OK does.
+    ''' </summary>
+    Public Function NewProject(ByVal name As String, ByVal gameId As Integer) As FormMain
+        Dim f As FormMain = Main
+        f.ProjectSaved = True
+        [Call](f, "CloseProject")
+        SilenceTips()
+        f.PathConfigure = MePath("data\configurations\" & GameidToStr(gameId))
+        f.CreateNewProject(name, gameId)
+        Return f
+    End Function
+End Module
