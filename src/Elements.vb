@@ -761,8 +761,8 @@ Partial Public Class Elements
     <Category("Параметры текста")> _
         Public Overrides Property text() As String
             Get
-                ' The SStatic text lives on LabelOnStatic. Without a label it reads as empty, and
-                ' the setter ignores writes.
+                ' The SStatic text lives on LabelOnStatic. Without a label it reads as empty; the
+                ' first write creates the label.
                 If LabelOnStatic IsNot Nothing Then
                     Return LabelOnStatic.Text
                 Else
@@ -770,7 +770,17 @@ Partial Public Class Elements
                 End If
             End Get
             Set(ByVal value As String)
-                ' Preventing settings text of element.
+                If LabelOnStatic Is Nothing Then
+                    LabelOnStatic = New Windows.Forms.Label With {.AutoSize = True, .BackColor = Color.Transparent, _
+                                                                  .ContextMenuStrip = VisElement.ContextMenuStrip}
+                    AddHandler LabelOnStatic.MouseDown, AddressOf LabelOnStatic_MouseDown
+                    AddHandler LabelOnStatic.MouseMove, AddressOf LabelOnStatic_MouseMove
+                    VisElement.Controls.Add(LabelOnStatic)
+                    ' Both setters act on the label once it exists.
+                    TextColor = TextColor
+                    complex_mode = complex_mode
+                End If
+                LabelOnStatic.Text = value
             End Set
         End Property
         <Description("Координаты расположения текста на элементе Static. Если элемент не имеет текстуры, TextPosition должен быть равен 0;0")> _
@@ -788,10 +798,9 @@ Partial Public Class Elements
             End Get
             Set(ByVal value As Point)
                 If LabelOnStatic Is Nothing Then Exit Property
-                ' Without a texture, moving the text moves the label's parent instead of the
-                ' label.
+                ' Without a texture the label stays at 0;0, as the getter reports.
                 If VisElement.Tag.texture = "none" Then
-                    LabelOnStatic.Parent.Location = value
+                    LabelOnStatic.Location = New Point(0, 0)
                 Else
                     LabelOnStatic.Location = value
                 End If

@@ -55,10 +55,10 @@ Partial Public Class FormMain
                    Else If s = "BottomLeft" Then talign = ContentAlignment.BottomLeft _
                    Else If s = "BottomCenter" Then talign = ContentAlignment.BottomCenter _
                    Else If s = "BottomRight" Then talign = ContentAlignment.BottomRight
-                ' SEditBox elements take a converted alignment, and every other element takes the
-                ' ContentAlignment as is. Names must match exactly and are case-sensitive. An
-                ' unmatched name leaves talign at its default value of 0.
-                ElementClass.ClassObj.TextAlign = CObj(IIf(ElementClass.ClassName = "SEditBox", Functions.GetAlignFromHAlign(CType(talign, HorizontalAlignment)), talign))
+                ' SEditBox elements take the HorizontalAlignment name they were saved with, and
+                ' every other element takes the ContentAlignment. Names must match exactly and are
+                ' case-sensitive. An unmatched name leaves talign at its default value of 0.
+                ElementClass.TextAlign = If(ElementClass.ClassName = "SEditBox", [Enum].Parse(GetType(HorizontalAlignment), s), CObj(talign))
             End If
         ElseIf prop = "callbacks" Then
             If type = 1 Then Return ElementClass.callbacks Else ElementClass.callbacks = value
@@ -130,8 +130,8 @@ Partial Public Class FormMain
                 Dim arr() As String = ElementClass.Items
                 Dim fstr As String = ""
                 ' The early return is needed because Mid below trims the last "|" with length
-                ' fstr.Length - 1, which is -1 for an empty list.
-                If arr.Length = 0 Then
+                ' fstr.Length - 1, which is -1 for an empty list; Items never set are Nothing.
+                If arr Is Nothing OrElse arr.Length = 0 Then
                     Return ""
                 Else
                     For i As Integer = 0 To arr.Length - 1
