@@ -65,26 +65,47 @@ Public Module Modal
     Public Unexpected As String = ""
 
     ''' <summary>
+    ''' Runs action on the next visible form that match accepts.
+    ''' </summary>
+    Public Sub AnswerWhen(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form))
+        Pending.Add(Function(f)
+                        If Not match(f) Then Return False
+                        action(f)
+                        Return True
+                    End Function)
+    End Sub
+
+    ''' <summary>
     ''' Runs action on the next visible form of type T.
     ''' </summary>
     Public Sub Answer(Of T As Form)(ByVal action As Action(Of T))
-        Pending.Add(Function(f)
-                        If Not TypeOf f Is T Then Return False
-                        action(DirectCast(f, T))
-                        Return True
-                    End Function)
+        AnswerWhen(Function(f) TypeOf f Is T, Sub(f) action(DirectCast(f, T)))
     End Sub
 
     ''' <summary>
     ''' Closes the next message box with result and keeps its text in LastMessage.
     ''' </summary>
     Public Sub AnswerMessage(ByVal result As DialogResult)
-        Pending.Add(Function(f)
-                        If Not IsMessageBox(f) Then Return False
-                        LastMessage = MessageText(f)
-                        f.DialogResult = result
-                        Return True
-                    End Function)
+        AnswerWhen(AddressOf IsMessageBox, Sub(f)
+                                               LastMessage = MessageText(f)
+                                               f.DialogResult = result
+                                           End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Answers the next open or save file dialog with path, or cancels it when path is Nothing.
+    ''' </summary>
+    Public Sub AnswerFile(ByVal path As String)
+        AnswerWhen(Function(f) f.GetType().Name = "DialogForm",
+                   Sub(f)
+                       If path Is Nothing Then
+                           f.DialogResult = DialogResult.Cancel
+                           Exit Sub
+                       End If
+                       Dim label As Control = f.Controls.Cast(Of Control)().First(Function(c) c.Text = "File name:")
+                       f.Controls.OfType(Of ComboBox)().OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First().Text = path
+                       f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                   End Sub)
     End Sub
 
     Public ReadOnly Property Unanswered As Integer
