@@ -35,6 +35,28 @@ Public Module App
         Return m.Invoke(target, args)
     End Function
 
+    ''' <summary>
+    ''' Raises a mouse event ("Down", "Move" or "Up") on ctrl as the control itself does.
+    ''' </summary>
+    Public Sub Mouse(ByVal ctrl As Control, ByVal kind As String, ByVal button As MouseButtons, ByVal x As Integer, ByVal y As Integer)
+        [Call](ctrl, "OnMouse" & kind, New MouseEventArgs(button, 1, x, y, 0))
+    End Sub
+
+    ''' <summary>
+    ''' Adds an element of type elName to owner at pos the way a user does: the type chosen in
+    ''' ElementsPanel, then a click on owner. Returns the new element's wrapper.
+    ''' </summary>
+    Public Function Place(ByVal elName As String, ByVal owner As Control, ByVal pos As Point) As Object
+        Main.ElementsPanel.SelectedNode = Main.ElementsPanel.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = elName)
+        If owner Is Main.MainFormPrj Then
+            Mouse(owner, "Up", MouseButtons.Left, pos.X, pos.Y)
+        Else
+            Mouse(owner, "Down", MouseButtons.Left, pos.X, pos.Y)
+            Mouse(owner, "Up", MouseButtons.Left, pos.X, pos.Y)
+        End If
+        Return Main.PropertyGrid1.SelectedObject
+    End Function
+
     Public Function Field(ByVal target As Object, ByVal name As String) As Object
         Return target.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(target)
     End Function
