@@ -10,5 +10,6 @@ Partial Public Class FormMain
     Public Sub DrawSelectionElement(ByVal element As Control)
     End Sub
     Public Sub SetButtonImg(ByVal element As Control, ByVal state As String)
+        element.BackgroundImage = Image.FromFile(GdiPath(PathConfigure & "\" & CallByName(element.Tag, "texture_" & state, CallType.Get) & ".bmp"))
     End Sub
 End Class
