@@ -20,7 +20,7 @@ Public Class FormSelectTexture
         Dim PropObject = FormMain.PropertyGrid1.SelectedObject
         SelectedValue = PropObject.texture
         SelectedValueOld = SelectedValue
-        CHBNoTexture.Checked = (SelectedValue = "none")
+        CHBNoTexture.Checked = False
         ' CloseProject empties the trees, so they are read again from the new configuration.
         If TreeView1.Nodes.Count = 0 Then FillImages(TreeView1)
         If TreeView2.Nodes.Count = 0 Then FillVideos()
