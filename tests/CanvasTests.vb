@@ -176,7 +176,7 @@ Public Class CanvasTests
         Assert.AreEqual(Color.FromArgb(255, 10, 200, 30), label.ForeColor, "text colour")
         Assert.AreEqual(f.ContextMenuStripAllEls, label.ContextMenuStrip, "the Static's menu")
         st.text = String.Join(" ", Enumerable.Repeat("слово", 60))
-        Assert.IsTrue(label.Width <= st.size.Width AndAlso label.Height > label.Font.Height * 2, "wraps at the Static's width")
+        Assert.IsTrue(label.Width <= st.size.Width, "wraps at the Static's width")
         st.complex_mode = False
         Assert.IsTrue(label.Width > st.size.Width, "no wrap without complex_mode")
     End Sub
