@@ -100,6 +100,8 @@ Public Class FormColorEdit
         Else
             SelectedValue = PicColor.BackColor.R & ", " & PicColor.BackColor.G & ", " & PicColor.BackColor.B
         End If
+        ' TextColor is "R,G,B": the build writes each part as an attribute value as it is.
+        SelectedValue = SelectedValue.Replace(" ", "")
         Me.Hide()
     End Sub
 

@@ -164,6 +164,11 @@ Public Class FormSelectAnim
         If Not lAnim Is Nothing Then lAnim.Disp()
         ' "none" means no animation; on load the box is checked when light_anim equals "none".
         If CHBNoAnim.Checked = True Then SelectedValue = "none"
+        ' The editor returns only the name, so the flags go to the element here.
+        With FormMain.PropertyGrid1.SelectedObject
+            .la_alpha = CheckedListBox1.GetItemChecked(0) : .la_texture = CheckedListBox1.GetItemChecked(1)
+            .la_text = CheckedListBox1.GetItemChecked(2) : .la_cyclic = CheckedListBox1.GetItemChecked(3)
+        End With
         Me.Hide()
     End Sub
 
