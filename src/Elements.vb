@@ -1085,6 +1085,8 @@ Partial Public Class Elements
                 Return System.Drawing.Design.UITypeEditorEditStyle.Modal
             End Function
             Public Overrides Function EditValue(ByVal context As System.ComponentModel.ITypeDescriptorContext, ByVal provider As System.IServiceProvider, ByVal value As Object) As Object
+                ' The dialog serves SoundClick and SoundEnter, so it is handed the value being edited.
+                FormSelectSound.SelectedValue = value
                 FormSelectSound.ShowDialog()
                 Return FormSelectSound.SelectedValue
             End Function

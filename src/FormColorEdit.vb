@@ -102,12 +102,13 @@ Public Class FormColorEdit
         End If
         ' TextColor is "R,G,B": the build writes each part as an attribute value as it is.
         SelectedValue = SelectedValue.Replace(" ", "")
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog; after Hide, Mono leaves FormMain disabled.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         SelectedValue = SelectedValueOld
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub SelectColor(ByVal pic As PictureBox, ByVal textbox As TextBox)

@@ -54,10 +54,10 @@ Public Class FormNewProj
         FormMain.PathConfigure = MePath("data\configurations\" & CBConfig.Text)
         ' Game id 1, 2, 3 as GameidToStr reads it: the order of CBType's items.
         FormMain.CreateNewProject(name, CBType.SelectedIndex + 1)
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

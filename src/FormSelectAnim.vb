@@ -169,14 +169,15 @@ Public Class FormSelectAnim
             .la_alpha = CheckedListBox1.GetItemChecked(0) : .la_texture = CheckedListBox1.GetItemChecked(1)
             .la_text = CheckedListBox1.GetItemChecked(2) : .la_cyclic = CheckedListBox1.GetItemChecked(3)
         End With
-        Me.Hide()
+        ' Setting DialogResult ends ShowDialog; after Hide, Mono leaves FormMain disabled.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button2.Click
         If Not lAnim Is Nothing Then lAnim.Disp()
         ' Cancel restores the value read on load.
         SelectedValue = SelectedValueOld
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub Button3_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button3.Click

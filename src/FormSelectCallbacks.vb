@@ -27,11 +27,11 @@ Public Class FormSelectCallbacks
 
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         SelectedValue = "[" & String.Join(",", CheckedListBox1.CheckedItems.Cast(Of String)().ToArray) & "]"
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         SelectedValue = SelectedValueOld
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

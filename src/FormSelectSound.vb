@@ -13,12 +13,9 @@ Public Class FormSelectSound
     End Sub
 
     Private Sub FormSelectSound_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' SoundListEditor hands over no value: the property being edited is the grid's selected
-        ' row, SoundClick or SoundEnter.
-        Dim item As GridItem = FormMain.PropertyGrid1.SelectedGridItem
-        SelectedValueOld = "none"
-        If item IsNot Nothing AndAlso TypeOf item.Value Is String Then SelectedValueOld = item.Value
-        SelectedValue = SelectedValueOld
+        ' SoundListEditor hands over the value being edited, SoundClick's or SoundEnter's.
+        If SelectedValue Is Nothing Then SelectedValue = "none"
+        SelectedValueOld = SelectedValue
 
         ' The game names a sound by its path below the sounds folder without extension, as
         ' "interface\click".
@@ -40,11 +37,11 @@ Public Class FormSelectSound
 
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         If ListBox1.SelectedItem IsNot Nothing Then SelectedValue = ListBox1.SelectedItem
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         SelectedValue = SelectedValueOld
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 End Class

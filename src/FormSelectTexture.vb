@@ -135,13 +135,13 @@ Public Class FormSelectTexture
         End If
         If IsButton Then PropObject.UserTexture = UserTexture
         StopVideo()
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
     Private Sub BtnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
         SelectedValue = SelectedValueOld
         StopVideo()
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 
     Private Sub StopVideo()

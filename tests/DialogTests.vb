@@ -22,17 +22,6 @@ Public Class DialogTests
         Return XDocument.Load(IO.Path.Combine(folder, name & ".xml")).Root
     End Function
 
-    ''' <summary>
-    ''' Makes label the grid's selected row, as a click on it before its "..." button does.
-    ''' </summary>
-    Private Shared Sub SelectRow(ByVal label As String)
-        Dim g As GridItem = App.Main.PropertyGrid1.SelectedGridItem
-        Do While g.Parent IsNot Nothing
-            g = g.Parent
-        Loop
-        App.Main.PropertyGrid1.SelectedGridItem = g.GridItems.Cast(Of GridItem)().SelectMany(Function(c) c.GridItems.Cast(Of GridItem)()).First(Function(r) r.Label = label)
-    End Sub
-
     <Test> Public Sub NewProjectLoadsEditionLists()
         For id As Integer = 1 To 3
             Dim edition As String = GameidToStr(id)
@@ -104,6 +93,7 @@ Public Class DialogTests
         Assert.IsTrue(f.СохранитьПроектTSMenuItem.Enabled AndAlso f.СохранитьПроэктКакTSMenuItem.Enabled AndAlso f.ЗакрытьПроектToolStripMenuItem.Enabled AndAlso f.ПостроитьTSMenuItem.Enabled, "menu enabled")
         Assert.AreEqual(mine & "|CS", f.PathConfigure & "|" & f.ProjectType)
         Assert.IsTrue(Not P.Forms.FormNewProj.Visible, "dialog closed")
+        Assert.IsTrue(f.Enabled, "main window left disabled")
     End Sub
 
     <Test> Public Sub NewProjectDialogEmptyNameCreatesNothing()
@@ -134,7 +124,6 @@ Public Class DialogTests
         IO.File.WriteAllText(f.PathConfigure & "\sounds\test\pick.ogg", "")
         Dim listed As Boolean
         For Each ok As Boolean In New Boolean() {True, False}
-            SelectRow("SoundClick")
             Modal.Answer(Of FormSelectSound)(Sub(d)
                 listed = d.ListBox1.Items.Contains("none") AndAlso d.ListBox1.Items.Contains("test\pick")
                 d.ListBox1.SelectedItem = If(ok, "test\pick", "none")
@@ -181,6 +170,7 @@ Public Class DialogTests
             End Sub)
             button.TextColor = New Elements.ColorEditor().EditValue(Nothing, Nothing, button.TextColor)
             Assert.AreEqual("10,20,30;40,50,60;70,80,90;100,110,120;", button.TextColor, "OK " & ok)
+            Assert.IsTrue(f.Enabled, "main window left disabled")
         Next
         Assert.AreEqual(colours(0).ToArgb(), CType(button.ClassObj, Control).ForeColor.ToArgb(), "shown colour")
         Dim tc As XElement = Build(f, "clr").Element("Static1").Element("button1").Element("text_color")
