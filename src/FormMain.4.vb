@@ -1,4 +1,4 @@
-﻿Imports System.Xml.Linq
+Imports System.Xml.Linq
 Imports System.Collections
 Imports System.IO
 Imports System.IO.File
