@@ -38,6 +38,12 @@ Public Module Runner
             Next
         Next
         Console.WriteLine(passed & " passed, " & failed & " failed")
+        ' A dialog that showed a message box owns that box; Mono's finalizer of the dialog, run at
+        ' exit, lays the dialog out after its fonts are freed. The default forms are disposed here.
+        Dim forms As Object = Global.WindowsApplication1.My.MyProject.Forms
+        For Each f In forms.GetType().GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+            If GetType(Form).IsAssignableFrom(f.FieldType) AndAlso f.GetValue(forms) IsNot Nothing Then CType(f.GetValue(forms), Form).Dispose()
+        Next
         Return If(failed = 0, 0, 1)
     End Function
 End Module
