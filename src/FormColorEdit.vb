@@ -92,16 +92,14 @@ Public Class FormColorEdit
 
     Private Sub BtnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         If CBAddSetingsColor.Checked Then
-            SelectedValue = PicAddColor1.BackColor.R & ", " & PicAddColor1.BackColor.G & ", " _
-                & PicAddColor1.BackColor.B & ";" & PicAddColor2.BackColor.R & ", " & PicAddColor2.BackColor.G & ", " _
-                            & PicAddColor2.BackColor.B & ";" & PicAddColor3.BackColor.R & ", " & PicAddColor3.BackColor.G & ", " _
-                            & PicAddColor3.BackColor.B & ";" & PicAddColor4.BackColor.R & ", " & PicAddColor4.BackColor.G & ", " _
+            SelectedValue = PicAddColor1.BackColor.R & "," & PicAddColor1.BackColor.G & "," _
+                & PicAddColor1.BackColor.B & ";" & PicAddColor2.BackColor.R & "," & PicAddColor2.BackColor.G & "," _
+                            & PicAddColor2.BackColor.B & ";" & PicAddColor3.BackColor.R & "," & PicAddColor3.BackColor.G & "," _
+                            & PicAddColor3.BackColor.B & ";" & PicAddColor4.BackColor.R & "," & PicAddColor4.BackColor.G & "," _
                             & PicAddColor4.BackColor.B & ";"
         Else
-            SelectedValue = PicColor.BackColor.R & ", " & PicColor.BackColor.G & ", " & PicColor.BackColor.B
+            SelectedValue = PicColor.BackColor.R & "," & PicColor.BackColor.G & "," & PicColor.BackColor.B
         End If
-        ' TextColor is "R,G,B": the build writes each part as an attribute value as it is.
-        SelectedValue = SelectedValue.Replace(" ", "")
         ' Setting DialogResult ends ShowDialog; after Hide, Mono leaves FormMain disabled.
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
