@@ -122,16 +122,15 @@ Public Class UserProgressBar
         BackgroundImageLayout = ImageLayout.Stretch
         FillColor = Color.Green
         BackColor = SystemColors.Window
-        ' Texture is still Nothing here, so the TextureBrush constructor throws. No fill is drawn
-        ' until ProgressTexture is set or FillStyle becomes Solid.
+        ' Texture is still Nothing here, so the fill is drawn in FillColor until ProgressTexture is
+        ' set.
         FillStyle = FillStyleEnum.Texture
         DrawProgress()
     End Sub
     
     Private Sub DrawProgress()
-        ' Any failure leaves the previous background image in place. This includes a missing
-        ' texture, zero width or height, and Maximum 0, which makes the ratio NaN or infinite for
-        ' CInt.
+        ' Any failure leaves the previous background image in place. This includes zero width or
+        ' height, and Maximum equal to Minimum, which makes the ratio NaN or infinite for CInt.
         Try
             Pimg = New Bitmap(Width, Height, Imaging.PixelFormat.Format32bppArgb)
             
@@ -141,7 +140,7 @@ Public Class UserProgressBar
             Gr.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAliasGridFit
             
             Dim FillBrush As Brush
-            If FillStyle = FillStyleEnum.Solid Then
+            If FillStyle = FillStyleEnum.Solid OrElse ProgressTexture Is Nothing Then
                 FillBrush = New SolidBrush(FillColor)
             ElseIf ProgressOrientation = OrientationEnum.Horisontal Then
                 FillBrush = New TextureBrush(ProgressTexture)
@@ -149,29 +148,32 @@ Public Class UserProgressBar
                 FillBrush = New TextureBrush(ProgressTexture)
             End If
             Dim rf As Rectangle
+            ' The part of the way from Minimum to Maximum, as Double: CurVal 30 of 0 to 100 is 0.3,
+            ' and CurVal 20 of 20 to 100 is 0.
+            Dim ratio As Double = (CDbl(CurVal) - min) / (CDbl(max) - min)
             If ProgressOrientation = OrientationEnum.Horisontal Then
-                ' `/` divides as Double, so CurVal 30, Maximum 100 and Width 200 give a 60-pixel
-                ' fill. Values above Maximum reach past the bitmap and are clipped.
-                rf = New Rectangle(0, 0, CInt(CurVal / max * Width), Height)
+                ' At 0.3 a Width of 200 gives a 60-pixel fill. Values above Maximum reach past the
+                ' bitmap and are clipped.
+                rf = New Rectangle(0, 0, CInt(ratio * Width), Height)
             Else
                 ' Fills from the bottom up: with Height 100 at 30%, the rectangle starts at y = 70
                 ' and is 30 pixels tall.
-                rf = New Rectangle(0, Height - CInt(CurVal / max * Height), Width, CInt(CurVal / max * Height))
+                rf = New Rectangle(0, Height - CInt(ratio * Height), Width, CInt(ratio * Height))
             End If
             Gr.FillRectangle(FillBrush, rf)
+            FillBrush.Dispose()
             Dim strText As String = String.Empty
             Select Case WrittenText
                 Case WTenum.None
                     strText = String.Empty
                 Case WTenum.PartOfOne
-                    ' CInt rounds the ratio to the nearest integer, with ties to even, so this
-                    ' shows 0 or 1 while CurVal stays within Maximum.
-                    strText = CStr(CInt(CurVal / max))
+                    ' Two decimals in the current culture: 37 of 150 shows as 0,25 in ru-RU.
+                    strText = CStr(Math.Round(ratio, 2))
                 Case WTenum.Percentage
                     ' For example, 37 of 150 is 24.67, shown as 25.
-                    strText = CStr(CInt(CurVal / max * 100))
+                    strText = CStr(CInt(ratio * 100))
                 Case WTenum.PercentageWithSumbol
-                    strText = CStr(CInt(CurVal / max * 100)) + "%"
+                    strText = CStr(CInt(ratio * 100)) + "%"
                 Case WTenum.Text
                     strText = Text
             End Select
@@ -182,10 +184,15 @@ Public Class UserProgressBar
             If ProgressOrientation = OrientationEnum.Vertical Then
                 strFormat.FormatFlags = StringFormatFlags.DirectionVertical
             End If
-            Gr.DrawString(strText, Font, New SolidBrush(ForeColor), New Rectangle(0, 0, Width, Height), strFormat)
-            
+            Dim TextBrush As New SolidBrush(ForeColor)
+            Gr.DrawString(strText, Font, TextBrush, New Rectangle(0, 0, Width, Height), strFormat)
+            TextBrush.Dispose()
+            strFormat.Dispose()
+            Gr.Dispose()
           
+            Dim OldImg As Image = BackgroundImage
             BackgroundImage = Pimg
+            If OldImg IsNot Nothing Then OldImg.Dispose()
         Catch
 
         End Try

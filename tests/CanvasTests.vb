@@ -31,6 +31,18 @@ Public Class CanvasTests
         Next
     End Sub
 
+    <Test> Public Sub ProgressBarFillsFromItsMinimum()
+        Dim f As FormMain = App.NewProject("bar", 1)
+        Dim bar = App.Place("ProgressBar", f.MainFormPrj, New Point(300, 20))
+        bar.Minimum = 20
+        bar.ProgressValue = 20
+        Dim img As Bitmap = bar.ClassObj.BackgroundImage
+        Assert.AreEqual(0, CInt(img.GetPixel(1, img.Height \ 2).A), "filled at the minimum")
+        bar.ProgressValue = 60
+        img = bar.ClassObj.BackgroundImage
+        Assert.IsTrue(img.GetPixel(img.Width * 4 \ 10, img.Height \ 2).A > 0 AndAlso img.GetPixel(img.Width * 6 \ 10, img.Height \ 2).A = 0, "half way")
+    End Sub
+
     <Test> Public Sub PointerAddsNothing()
         Dim f As FormMain = App.NewProject("p", 1)
         f.ElementsPanel.SelectedNode = f.ElementsPanel.Nodes(0)
