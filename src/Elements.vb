@@ -288,11 +288,9 @@ Partial Public Class Elements
                 Case "SList", "SFrame" 'Если класс выбранного элемента SList или SFrame
                     need = True
                     For Each file In textes
-                        ' Left(file, 2) keeps only the underscore and the first letter. For value
-                        ' "a" and "_rt.bmp", the name passed on is "a_r".
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
-                            ErrorNoTexture(value & Left(file, 2), VisElement.Tag.ClassName)
+                            ErrorNoTexture(value, VisElement.Tag.ClassName)
                             need = False 'Прерываем назначение текстуры
                             Exit Property
                         End If
@@ -337,14 +335,14 @@ Partial Public Class Elements
                         Next
                         g.DrawImage(bImgRightTop, New Rectangle(bf.Width - bImgRightTop.Width, 0, bImgRightTop.Width, bImgRightTop.Height))
                         ' Rows start below the _lt corner and advance by the height of the _back
-                        ' tile. So _back sets the vertical pitch of both side edges and of the
-                        ' fill, not the _l or _r tiles.
-                        For y = y To bf.Height - bImgLeftBottom.Height Step bImgback.Height
+                        ' tile, or of the _l tile when there is no _back. So _back sets the
+                        ' vertical pitch of both side edges and of the fill.
+                        For y = y To bf.Height - bImgLeftBottom.Height Step If(bImgback Is Nothing, bImgLeft.Height, bImgback.Height)
                             ' The bottom corners and bottom edge are drawn after this loop, so
                             ' they paint over the lowest rows.
                             If y + bImgLeft.Height > bf.Height Then
-                                g.DrawImage(bImgLeft, New Rectangle(0, y, bImgLeft.Width, bImgLeft.Height - (y + bImgLeft.Height - (bf.Height - bImgLeft.Height))))
-                                g.DrawImage(bImgRight, New Rectangle(bf.Width - bImgRight.Width, y, bImgRight.Width, bImgLeft.Height - (y + bImgLeft.Height - (bf.Height - bImgLeft.Height))))
+                                g.DrawImage(bImgLeft, New Rectangle(0, y, bImgLeft.Width, bImgLeft.Height - (y + bImgLeft.Height - bf.Height)))
+                                g.DrawImage(bImgRight, New Rectangle(bf.Width - bImgRight.Width, y, bImgRight.Width, bImgLeft.Height - (y + bImgLeft.Height - bf.Height)))
                             Else
                                 g.DrawImage(bImgLeft, New Rectangle(0, y, bImgLeft.Width, bImgLeft.Height))
                                 g.DrawImage(bImgRight, New Rectangle(bf.Width - bImgRight.Width, y, bImgRight.Width, bImgRight.Height))
@@ -381,7 +379,13 @@ Partial Public Class Elements
                         ' 10 wide and _t tile 16 gives a minimum width of 27; _rt and _rb each 12
                         ' high give a minimum height of 25.
                         VisElement.MinimumSize = New Size(bImgmiddleTop.Width + bImgBottom.Width + 1, bImgRightTop.Height + bImgRightBottom.Height + 1)
+                        g.Dispose()
+                        For Each part As Image In New Image() {bImgback, bImgBottom, bImgTop, bImgmiddleTop, bImgLeft, bImgRight, bImgLeftBottom, bImgRightBottom, bImgRightTop}
+                            If part IsNot Nothing Then part.Dispose()
+                        Next
+                        Dim oldBitmap As Image = VisElement.BackgroundImage
                         VisElement.BackgroundImage = bf
+                        If oldBitmap IsNot Nothing Then oldBitmap.Dispose()
                         ' For lists and frames the bitmap already matches the element, so this
                         ' only matters during editing; buttons snap to the image size.
                         CorrectSize(VisElement)
@@ -404,7 +408,7 @@ Partial Public Class Elements
                     For Each file In textes
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
-                            ErrorNoTexture(value & Left(file, 2), VisElement.Tag.ClassName)
+                            ErrorNoTexture(value, VisElement.Tag.ClassName)
                             need = False 'Прерываем назначение текстуры
                             Exit Property
                         End If
@@ -440,7 +444,7 @@ Partial Public Class Elements
                     For Each file In textes
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
-                            ErrorNoTexture(value & Left(file, 2), VisElement.Tag.ClassName)
+                            ErrorNoTexture(value, VisElement.Tag.ClassName)
                             need = False 'Прерываем назначение текстуры
                             Exit Property
                         End If
@@ -460,7 +464,7 @@ Partial Public Class Elements
                     For Each file In textes
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
-                            ErrorNoTexture(value & Left(file, 2), VisElement.Tag.ClassName)
+                            ErrorNoTexture(value, VisElement.Tag.ClassName)
                             need = False 'Прерываем назначение текстуры
                             Exit Property
                         End If
@@ -1935,10 +1939,10 @@ Partial Public Class Elements
             End Get
             Set(ByVal value As Double)
                 Value_ = value
-                ' CStr uses the current culture. A comma decimal separator is turned into ".", so
-                ' 1.5 shows as "1.5". A whole number gets ".0" while IsFloat is on, so 3 shows as
-                ' "3.0".
-                VisElement.LabelOnSpin.Text = IIf(InStr(value, ",") > 0, CStr(Value_).Replace(",", "."), CStr(Value_) & IIf(IsFloat, ".0", ""))
+                ' CStr uses the current culture. A fractional value is shown with "." in any
+                ' culture, so 1.5 shows as "1.5". A whole number gets ".0" while IsFloat is on, so 3
+                ' shows as "3.0".
+                VisElement.LabelOnSpin.Text = IIf(Value_ <> Math.Floor(Value_), CStr(Value_).Replace(",", "."), CStr(Value_) & IIf(IsFloat, ".0", ""))
             End Set
         End Property
 
@@ -1950,15 +1954,19 @@ Partial Public Class Elements
             SpinValue = Value_ - AddingValue
         End Sub
         Private Sub UpButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            If sender.BackgroundImage IsNot Nothing Then sender.BackgroundImage.Dispose()
             sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_h.bmp"))
         End Sub
         Private Sub DownButton_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            If sender.BackgroundImage IsNot Nothing Then sender.BackgroundImage.Dispose()
             sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_h.bmp"))
         End Sub
         Private Sub UpButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            If sender.BackgroundImage IsNot Nothing Then sender.BackgroundImage.Dispose()
             sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_t_e.bmp"))
         End Sub
         Private Sub DownButton_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+            If sender.BackgroundImage IsNot Nothing Then sender.BackgroundImage.Dispose()
             sender.BackgroundImage = Image.FromFile(GdiPath(FormMain.PathConfigure & "\ui_common\ui_spiner_button_b_e.bmp"))
         End Sub
 

@@ -24,6 +24,8 @@ Public Class FormColorEdit
             With MSplit(0).Split(",")
                 TBAddColor1.Text = MSplit(0)
                 PicAddColor1.BackColor = Color.FromArgb(255, .ElementAt(0), .ElementAt(1), .ElementAt(2))
+                TBColor.Text = MSplit(0)
+                PicColor.BackColor = PicAddColor1.BackColor
             End With
             With MSplit(1).Split(",")
                 TBAddColor2.Text = MSplit(1)

@@ -139,7 +139,7 @@ Partial Public Class FormMain
             MainFormPrj.Size = New Size(RightForm.Left - MainFormPrj.Left, DownForm.Top - MainFormPrj.Top)
             ElementsPanel.Size = New Size(PropertyGrid1.Width, Me.Height / 4.15)
 
-            PanelProgress.Location = New Point(MainFormPrj.Left + MainFormPrj.Width / 2 - PanelProgress.Width / 2, MainFormPrj.Height / 2 - PanelProgress.Height / 2)
+            PanelProgress.Location = New Point(MainFormPrj.Left + MainFormPrj.Width / 2 - PanelProgress.Width / 2, MainFormPrj.Top + MainFormPrj.Height / 2 - PanelProgress.Height / 2)
 
             LabelBrowser.Location = New Point(LeftForm.Width, ElementsPanel.Height + ElementsPanel.Top)
             LabelBrowser.Width = PropertyGrid1.Width

@@ -185,7 +185,11 @@ Partial Public Class FormMain
         NowProjectPath = ""
         NowProjectName = ""
         ProjectLoaded = False
+        Dim closedControls() As Control = MainFormPrj.Controls.Cast(Of Control)().ToArray()
         MainFormPrj.Controls.Clear()
+        For Each c As Control In closedControls
+            c.Dispose()
+        Next
         PropertyGrid1.SelectedObject = Nothing
         BrowserElements.Nodes.Clear()
         EnableControls(False)
@@ -283,7 +287,9 @@ Partial Public Class FormMain
 
     Private Sub DrawCaptionStringOfForm(ByVal Graphic As Graphics, ByVal s As String)
         'в нижний прямоугольник выводим название формы
-        Graphic.DrawString(s, New Font(ButtonCloseW.Font, FontStyle.Bold), Brushes.Yellow, LeftForm.Width, Ceiling(UpForm.Height / 9))
+        Using CaptionFont As New Font(ButtonCloseW.Font, FontStyle.Bold)
+            Graphic.DrawString(s, CaptionFont, Brushes.Yellow, LeftForm.Width, Ceiling(UpForm.Height / 9))
+        End Using
     End Sub
 
     'горячие клавиши

@@ -102,10 +102,9 @@ Partial Public Class FormMain
         ElseIf prop = "pos" Then
             If type = 1 Then Return ElementClass.ProgressValue Else ElementClass.ProgressValue = CInt(value)
         ElseIf prop = "step" Then
-            ' CSng parses with the current culture, so the saved "." is swapped for "," before
-            ' parsing, and "," is turned back into "." on read. For example, "0.5" is parsed as
-            ' "0,5".
-            If type = 1 Then Return CStr(ElementClass.TrackStep).Replace(",", ".") Else ElementClass.TrackStep = CSng(value.Replace(".", ","))
+            ' The value is saved with "." whatever the culture, "," being turned into "." on read,
+            ' and Val reads "." in any culture. For example, "0.5" is read as 0.5.
+            If type = 1 Then Return CStr(ElementClass.TrackStep).Replace(",", ".") Else ElementClass.TrackStep = CSng(Val(value))
         ElseIf prop = "complex_mode" Then
             If type = 1 Then Return ElementClass.complex_mode.ToString Else ElementClass.complex_mode = CBool(value)
         ElseIf prop = "max_symb_count" Then

@@ -311,7 +311,7 @@ skiptextalign:
                     If propValue <> "none" Then writer.WriteElementString("sound_h", propValue)
                 ElseIf i = "ItemHeight" Then 'combobox
 
-                    Dim tmpSt() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(",")
+                    Dim tmpSt() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(";")(0).Split(",")
                     ' Closes the element opened above and opens a second one with the same name,
                     ' inset inside it. A frame at 100,50 sized 200x30 gives 105,55 sized 190x23.
                     ' The end-of-element logic below then applies to this second element.

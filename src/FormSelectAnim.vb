@@ -92,6 +92,9 @@ Public Class FormSelectAnim
         ' If the element has no text, TextBM stays Nothing and FullBM holds only the texture.
         FullBM = LightBM
         TranspControl1.BackImage = FullBM
+        gr1.Dispose()
+        gr2.Dispose()
+        If GrText IsNot Nothing Then GrText.Dispose()
 
         SelObj = Nothing
         PicText.Location = New Point(0, 0)
@@ -158,6 +161,12 @@ Public Class FormSelectAnim
 
         Next
 
+    End Sub
+
+    Private Sub CheckedListBox1_ItemCheck(ByVal sender As Object, ByVal e As ItemCheckEventArgs) Handles CheckedListBox1.ItemCheck
+        ' A tick on the item already selected changes no selection, and the new check is in
+        ' place only after this event, so the preview is redrawn afterwards.
+        If AnimList.SelectedNode IsNot Nothing Then BeginInvoke(New EventHandler(AddressOf CheckedListBox1_SelectedIndexChanged), sender, EventArgs.Empty)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -23,6 +23,9 @@ Public Class UserComboBox
         _Panel = P
     End Sub
     Public Sub AddItems(ByVal str() As String)
+        For Each old As Control In _Panel.Controls.Cast(Of Control)().ToArray()
+            old.Dispose()
+        Next
         _Panel.Controls.Clear()
         Dim Index As Integer
         Dim Last As Label

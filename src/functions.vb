@@ -280,9 +280,8 @@ Module Functions
         End If
     End Sub
     Private Sub PicOnRB_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
-        ' Setting Checked directly can clear the only checked radio button in a group, which a
-        ' normal click never does.
-        sender.Tag.Checked = Not sender.Tag.Checked
+        ' Like a click on the button itself: it checks the button and never clears it.
+        sender.Tag.Checked = True
     End Sub
 
     Private Sub PicOnRB_MouseEnter(ByVal sender As Object, ByVal e As EventArgs)
@@ -365,7 +364,8 @@ Module Functions
         g.Clear(Color.FromArgb(13, 11, 12))
         ' The rectangle is copied from the screen, so the control must have a parent and be
         ' visible and uncovered to be captured.
-        g.CopyFromScreen(New Point(obj.Parent.Left + obj.Left, obj.Parent.Top + obj.Top), New Point(0, 0), New Size(w, h))
+        g.CopyFromScreen(obj.Parent.PointToScreen(obj.Location), New Point(0, 0), New Size(w, h))
+        g.Dispose()
 
         Return bmp
     End Function

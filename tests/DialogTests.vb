@@ -182,13 +182,18 @@ Public Class DialogTests
         Dim st = App.Place("Static", f.MainFormPrj.Controls(0), New Point(10, 10))
         st.texture = "ui_hud\ui_hud_shk_health"
         Dim opacity As Integer = 100
+        Dim preview As Boolean = True
         For Each ok As Boolean In New Boolean() {True, False}
             Modal.Answer(Of FormSelectAnim)(Sub(d)
                 d.CHBNoAnim.Checked = False
                 d.AnimList.SelectedNode = d.AnimList.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = If(ok, "ui_btn_hint", "intro_1"))
                 App.Pump(300)
                 If ok Then opacity = d.TranspControl1.Opacity
+                ' Ticking the selected item shows the preview of the new flags.
+                d.CheckedListBox1.SelectedIndex = 2
                 d.CheckedListBox1.SetItemChecked(2, Not ok)
+                App.Pump()
+                preview = preview AndAlso d.TranspControl1.BackImage Is App.Field(d, If(ok, "TextureBM", "FullBM"))
                 If ok Then d.Button1.PerformClick() Else d.Button2.PerformClick()
             End Sub)
             st.light_anim = New Elements.SStatic.AnimEditor().EditValue(Nothing, Nothing, st.light_anim)
@@ -196,6 +201,7 @@ Public Class DialogTests
             Assert.IsTrue(st.la_alpha AndAlso st.la_texture AndAlso Not st.la_text AndAlso st.la_cyclic, "flags after OK " & ok)
         Next
         Assert.IsTrue(opacity < 100, "preview not animated")
+        Assert.IsTrue(preview, "preview of the ticked flags")
         Dim x As XElement = Build(f, "anim").Element("Static1").Element("Static2")
         Assert.AreEqual("ui_btn_hint|1|1|0|1", String.Join("|", {"light_anim", "la_alpha", "la_texture", "la_text", "la_cyclic"}.Select(Function(a) x.Attribute(a).Value)))
     End Sub

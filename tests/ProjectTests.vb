@@ -41,9 +41,10 @@ Public Class ProjectTests
         App.Place("EditBox", f.MainFormPrj, New Point(600, 150)).TextAlign = HorizontalAlignment.Right
         Dim st = App.Place("Static", f.MainFormPrj, New Point(600, 200))
         st.text = "без текстуры"
-        For Each el In New String() {"Button", "List", "Frame", "FrameLine", "SpinNum", "ProgressBar", "TrackBar"}
+        For Each el In New String() {"Button", "List", "Frame", "FrameLine", "SpinNum", "ProgressBar"}
             App.Place(el, root, New Point(20, 150))
         Next
+        App.Place("TrackBar", root, New Point(20, 150)).TrackStep = 0.5F
         Dim before As List(Of String) = Snapshot(f, f.MainFormPrj)
         Dim path As String = TempPath("round")
         Modal.AnswerFile(path)
@@ -52,10 +53,18 @@ Public Class ProjectTests
 
         f.ЗакрытьПроектToolStripMenuItem.PerformClick()
         Assert.AreEqual(0, f.MainFormPrj.Controls.Count, "closed")
-        Modal.AnswerFile(path)
-        f.ОткрытьПроектTSMenuItem.PerformClick()
-        Assert.AreEqual(0, Modal.Unanswered, "no open dialog")
-        Dim after As List(Of String) = Snapshot(f, f.MainFormPrj)
+        ' Opened where the decimal separator is a dot, the step 0.5 stays 0.5.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim after As List(Of String)
+        Try
+            Modal.AnswerFile(path)
+            f.ОткрытьПроектTSMenuItem.PerformClick()
+            Assert.AreEqual(0, Modal.Unanswered, "no open dialog")
+            after = Snapshot(f, f.MainFormPrj)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
         Assert.AreEqual(String.Join(vbLf, before), String.Join(vbLf, after), "elements after reopening")
         Assert.IsTrue(f.ProjectSaved AndAlso f.ПостроитьTSMenuItem.Enabled, "opened project state")
     End Sub
@@ -110,7 +119,7 @@ Public Class ProjectTests
             Dim root As Control = f.MainFormPrj.Controls(0)
             Dim button = App.Place("Button", root, New Point(10, 10))
             App.Place("Static", root, New Point(10, 50)).text = "Надпись"
-            App.Place("List", root, New Point(10, 100))
+            App.Place("List", root, New Point(10, 100)).TextColor = "10,20,30;40,50,60;70,80,90;100,110,120;"
             Dim tab = App.Place("TabControl", f.MainFormPrj, New Point(400, 20))
             Dim page As Control = tab.ClassObj.Controls(1).Tag.tabform.ClassObj
             App.Place("Frame", page, New Point(5, 5))
@@ -127,6 +136,8 @@ Public Class ProjectTests
             Assert.IsTrue(w.Element("Static1").Element("button1") IsNot Nothing, edition & ": button in the root Static")
             Assert.AreEqual("Надпись", CStr(w.Element("Static1").Element("Static2").Element("text")), edition & ": Static text")
             Assert.IsTrue(w.Element("Static1").Element("List1_frame") IsNot Nothing AndAlso w.Element("Static1").Element("List1") IsNot Nothing, edition & ": list frame and list")
+            Dim font As XElement = w.Element("Static1").Element("List1").Element("font")
+            Assert.AreEqual("10,20,30", font.@r & "," & font.@g & "," & font.@b, edition & ": list font colour")
             Assert.AreEqual(2, w.Element("tabcontrol1").Elements("button").Count, edition & ": tab buttons inside the tab control")
             Assert.IsTrue(w.Element(page.Name).Element("frame1") IsNot Nothing, edition & ": element on the page")
             Assert.AreEqual(2, w.Element("radiogroup1").Elements("button").Count, edition & ": radio buttons")

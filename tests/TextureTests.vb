@@ -60,6 +60,18 @@ Public Class TextureTests
                  End Sub)
         Assert.AreEqual("ui_common\ui_tablist_textbox", el.texture)
         Assert.AreEqual(el.ClassObj.Size, el.ClassObj.BackgroundImage.Size)
+
+        ' The _back part is optional: a group without it is drawn too.
+        Dim folder As String = App.Main.PathConfigure & "\ui_common\"
+        For Each part In {"_lt", "_b", "_rt", "_r", "_l", "_lb", "_t", "_rb"}
+            File.Copy(folder & "ui_tablist_textbox" & part & ".bmp", folder & "ui_noback" & part & ".bmp", True)
+        Next
+        el.texture = "ui_common\ui_noback"
+        For Each f In Directory.GetFiles(folder, "ui_noback_*")
+            File.Delete(f)
+        Next
+        Assert.AreEqual("ui_common\ui_noback", el.texture)
+        Assert.AreEqual(el.ClassObj.Size, el.ClassObj.BackgroundImage.Size, "no _back")
     End Sub
 
     <Test> Public Sub StaticGetsVideo()
@@ -75,6 +87,16 @@ Public Class TextureTests
         Assert.AreEqual(name, el.texture)
         Assert.IsTrue(el.Video, "Video not set")
         Assert.IsTrue(shot IsNot Nothing AndAlso el.ClassObj.BackgroundImage Is shot, "no video preview")
+        ' A control inside a container of a bordered window is taken from where it is on the screen.
+        Using host As New Form With {.StartPosition = FormStartPosition.Manual, .Location = New Point(200, 150)}
+            Dim box As New Panel With {.Location = New Point(20, 30)}
+            Dim pic As New PictureBox With {.Location = New Point(10, 10), .Size = New Size(40, 40), .BackColor = Color.Red}
+            box.Controls.Add(pic)
+            host.Controls.Add(box)
+            host.Show()
+            App.Pump(300)
+            Assert.AreEqual(Color.Red.ToArgb(), CType(GetScreenControl(pic), Bitmap).GetPixel(20, 20).ToArgb(), "nested control's shot")
+        End Using
     End Sub
 
     <Test> Public Sub ButtonGetsTexturePerState()
@@ -125,7 +147,7 @@ Public Class TextureTests
                                             End Sub)
         Modal.AnswerMessage(DialogResult.OK)
         el.texture = New Elements.MyClassMyPropertyEditor().EditValue(Nothing, Nothing, el.texture)
-        Assert.IsTrue(Modal.LastMessage.StartsWith("Не найдена текстура ui_common\ui_button_ordinary_l"), "message: " & Modal.LastMessage)
+        Assert.IsTrue(Modal.LastMessage.StartsWith("Не найдена текстура ui_common\ui_button_ordinary."), "message: " & Modal.LastMessage)
         Assert.AreEqual(old, el.texture)
         Assert.IsTrue(el.ClassObj.BackgroundImage Is img, "image changed")
     End Sub
