@@ -9,7 +9,7 @@ Partial Public Class Elements
     ''' here calls Tag.ClassName through it, so every subclass must define ClassName.
     ''' </summary>
     Private VisElement As Object
-    Public Class MyClassMyPropertyEditor
+    Public Class TextureEditor
         Inherits System.Drawing.Design.UITypeEditor
 
         Public Overrides Function GetEditStyle(ByVal context As System.ComponentModel.ITypeDescriptorContext) As System.Drawing.Design.UITypeEditorEditStyle
@@ -219,7 +219,7 @@ Partial Public Class Elements
     End Property
 
     <DisplayName("Texture")> <Description("Текстура элемента")> _
-    <Editor(GetType(MyClassMyPropertyEditor), GetType(UITypeEditor))> _
+    <Editor(GetType(TextureEditor), GetType(UITypeEditor))> _
     Public Overridable Property texture() As String
         Get
             Return Texture_

@@ -10,19 +10,19 @@ Partial Public Class FormMain
     ''' </summary>
     Private Sub SearchParentControl(ByVal Name As String)
         For Each control_ In Controls
-            If SearchParentControl_2(control_, Name) = True Then Exit For
-            SearchParentControl_1(control_, Name)
+            If IsParentNamed(control_, Name) = True Then Exit For
+            SearchParentInChildren(control_, Name)
         Next
     End Sub
 
-    Private Sub SearchParentControl_1(ByVal element As Control, ByVal Name As String)
+    Private Sub SearchParentInChildren(ByVal element As Control, ByVal Name As String)
         For Each control_ As Control In element.Controls
-            If SearchParentControl_2(control_, Name) = True Then Exit For
-            SearchParentControl_1(control_, Name)
+            If IsParentNamed(control_, Name) = True Then Exit For
+            SearchParentInChildren(control_, Name)
         Next
     End Sub
 
-    Private Function SearchParentControl_2(ByVal cntrl As Control, ByVal Name As String) As Boolean
+    Private Function IsParentNamed(ByVal cntrl As Control, ByVal Name As String) As Boolean
         If cntrl.Name = Name Then
             SearchedParent = cntrl
             Return True
@@ -60,8 +60,8 @@ Partial Public Class FormMain
         ScriptString(1).AppendLine(ProjFunc + "InitCallBacks()")
         ' Only controls inside MainFormPrj are emitted, each one before its children.
         For Each control_ As Control In MainFormPrj.Controls
-            BuildProj_Action(control_, Writer, ScriptString)
-            BuildProj_(control_, Writer, ScriptString)
+            BuildElement(control_, Writer, ScriptString)
+            BuildChildren(control_, Writer, ScriptString)
         Next
         ScriptString(0).AppendLine(ScriptString(3).ToString)
         ScriptString(0).AppendLine("end")
@@ -87,10 +87,10 @@ Partial Public Class FormMain
         MsgBox("Построение проекта успешно завершено!", MsgBoxStyle.Information, "Проект " + NowProjectName)
     End Sub
 
-    Private Sub BuildProj_(ByVal element As Control, ByVal writer As XmlTextWriter, ByVal ScriptString() As StringBuilder)
+    Private Sub BuildChildren(ByVal element As Control, ByVal writer As XmlTextWriter, ByVal ScriptString() As StringBuilder)
         For Each element_ As Control In element.Controls
-            BuildProj_Action(element_, writer, ScriptString)
-            BuildProj_(element_, writer, ScriptString)
+            BuildElement(element_, writer, ScriptString)
+            BuildChildren(element_, writer, ScriptString)
         Next
     End Sub
 

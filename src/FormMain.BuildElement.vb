@@ -9,7 +9,7 @@ Partial Public Class FormMain
     ''' Writes one control as an XML element and leaves it open while it still has unwritten
     ''' children; it is closed later, once its list in ElementsTree is empty.
     ''' </summary>
-    Private Sub BuildProj_Action(ByVal el As Windows.Forms.Control, _
+    Private Sub BuildElement(ByVal el As Windows.Forms.Control, _
                 ByVal writer As XmlTextWriter, _
                 ByVal ScriptString() As System.Text.StringBuilder)
         Console.WriteLine(el.Name + " >>> " + el.Text)

@@ -75,7 +75,7 @@ Partial Public Class FormMain
     Private Sub SaveAs(ByVal path As String)
         Dim project As New XElement("project", New XAttribute("type", ProjectType), _
                                     New XAttribute("pathconfigure", PathConfigure.Substring(Application.StartupPath.Length + 1)))
-        SaveAs_(MainFormPrj, project)
+        SaveChildren(MainFormPrj, project)
         IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(path))
         project.Save(path)
         NowProjectPath = path
@@ -84,7 +84,7 @@ Partial Public Class FormMain
         Me.Text = "Stalker UI Creator - " & NowProjectName
     End Sub
 
-    Private Sub SaveAs_(ByVal cntrl As Control, ByVal project As XElement)
+    Private Sub SaveChildren(ByVal cntrl As Control, ByVal project As XElement)
         For Each element As Control In cntrl.Controls
             If TypeOf element.Tag Is Elements AndAlso element.Name.Split("_")(0) <> "ispage" Then
                 Dim saved As New XElement(CStr(element.Tag.ClassName))
@@ -93,7 +93,7 @@ Partial Public Class FormMain
                 Next
                 project.Add(saved)
             End If
-            SaveAs_(element, project)
+            SaveChildren(element, project)
         Next
     End Sub
 #End Region

@@ -223,23 +223,23 @@ Partial Public Class FormMain
         BrowserElements.Nodes.Clear()
         Dim QueryControlS
         For Each QueryControlS In MainFormPrj.Controls
-            UpdateBrowserElements_2(QueryControlS)
-            UpdateBrowserElements_1(QueryControlS)
+            AddBrowserNode(QueryControlS)
+            AddBrowserChildren(QueryControlS)
         Next
     End Sub
 
-    Private Sub UpdateBrowserElements_1(cntrl As Control) 'траверс detail элементов
+    Private Sub AddBrowserChildren(cntrl As Control) 'траверс detail элементов
         Dim QueryControlD As Control 'detail элементы
 
         For Each QueryControlD In cntrl.Controls
-            UpdateBrowserElements_2(QueryControlD)
+            AddBrowserNode(QueryControlD)
 
-            UpdateBrowserElements_1(QueryControlD)
+            AddBrowserChildren(QueryControlD)
         Next
     End Sub
 
     'наполнение API наименованием элемента
-    Private Sub UpdateBrowserElements_2(ByVal cntrl As Control)
+    Private Sub AddBrowserNode(ByVal cntrl As Control)
         ' Tab buttons, controls inside checkboxes, unnamed controls, radio buttons and names whose
         ' first "_" segment is "ispage" get no entry.
         If Not TypeOf cntrl.Tag Is STabButton Then
@@ -257,21 +257,21 @@ Partial Public Class FormMain
         ' Every control with a matching name is visited, so duplicate names each get a selection
         ' drawn. Hidden controls are skipped.
         For Each QueryControl In MainFormPrj.Controls
-            SelectElementByName_2(QueryControl, name) 'сам элемент
-            SelectElementByName_1(QueryControl, name) 'detail элементы
+            SelectIfNamed(QueryControl, name) 'сам элемент
+            SelectChildrenByName(QueryControl, name) 'detail элементы
         Next
     End Sub
 
-    Private Sub SelectElementByName_1(cntrl As Control, name As String)
+    Private Sub SelectChildrenByName(cntrl As Control, name As String)
         Dim QueryControlD As Control 'detail элементы
 
         For Each QueryControlD In cntrl.Controls
-            SelectElementByName_2(QueryControlD, name)
-            SelectElementByName_1(QueryControlD, name)
+            SelectIfNamed(QueryControlD, name)
+            SelectChildrenByName(QueryControlD, name)
         Next
     End Sub
 
-    Private Sub SelectElementByName_2(ByVal cntrl As Control, ByVal name As String)
+    Private Sub SelectIfNamed(ByVal cntrl As Control, ByVal name As String)
         If cntrl.Name = name Then
             If cntrl.Visible = True Then DrawSelectionElement(cntrl)
         End If

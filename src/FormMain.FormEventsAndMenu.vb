@@ -36,7 +36,7 @@ Partial Public Class FormMain
             UnRegHotKeys()
         End If
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Init()
     End Sub
     ''' <summary>

@@ -100,7 +100,7 @@ Public Class FormSelectAnim
         PicText.Location = New Point(0, 0)
     End Sub
 
-    Private Sub BrowserElements_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles AnimList.AfterSelect
+    Private Sub AnimList_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles AnimList.AfterSelect
         If (CheckedListBox1.Enabled = False) Then CheckedListBox1.Enabled = True
         ' The old animation is disposed first so that only one animation drives the preview.
         If Not lAnim Is Nothing Then lAnim.Disp()

@@ -51,7 +51,7 @@ Public Class LightAnim
             AddHandler tmr.Tick, AddressOf Timer_ui_pda_contacts
         ElseIf AnimName = "ui_mp_minimap_af_enemy" Then
             tmr = New Timer With {.Interval = 1, .Enabled = False}
-            AddHandler tmr.Tick, AddressOf Timer_ui_mp_minimap_af
+            AddHandler tmr.Tick, AddressOf Timer_ui_mp_minimap_af_enemy
             ' The colour is set on the shared overlay, not on Obj. The neutral effect sets no
             ' colour, so it keeps whichever colour was last applied.
             FormSelectAnim.TranspControl2.GlassColor = Color.Red
@@ -61,7 +61,7 @@ Public Class LightAnim
             Speed = 3
         ElseIf AnimName = "ui_mp_minimap_af_friend" Then
             tmr = New Timer With {.Interval = 7, .Enabled = False}
-            AddHandler tmr.Tick, AddressOf Timer_ui_ui_mp_minimap_af_friend
+            AddHandler tmr.Tick, AddressOf Timer_ui_mp_minimap_af_friend
             FormSelectAnim.TranspControl2.GlassColor = Color.LightGreen
             Speed = 3
         ElseIf AnimName = "ui_mp_minimap_af_neutral" Then
@@ -236,7 +236,7 @@ Public Class LightAnim
         ' Ten toggles at 200 ms (five off/on pairs, about 2 s) are followed by a 0.9 s pause.
         If CountBlinks = 10 Then sender.Interval = 900
     End Sub
-    Private Sub Timer_ui_mp_minimap_af(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_ui_mp_minimap_af_enemy(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Re-shows the shared overlay each cycle, because the overlay is hidden again at the low
         ' end.
         If EnableShowHide AndAlso FormSelectAnim.TranspControl2.Visible = False Then FormSelectAnim.TranspControl2.Visible = True
@@ -255,7 +255,7 @@ Public Class LightAnim
             sender.Interval = 888
         End If
     End Sub
-    Private Sub Timer_ui_ui_mp_minimap_af_friend(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Timer_ui_mp_minimap_af_friend(ByVal sender As Object, ByVal e As System.EventArgs)
         If EnableShowHide AndAlso FormSelectAnim.TranspControl2.Visible = False Then FormSelectAnim.TranspControl2.Visible = True
         sender.Interval = 14
         AnimObj.Opacity = CInt(IIf(TransUp, AnimObj.Opacity + Speed, AnimObj.Opacity - Speed))

@@ -72,11 +72,11 @@ Module Functions
                     End If
                 End If
             End If
-            ModingAllCBOnForm_2(cntrl)
+            ModingAllCBInControl(cntrl)
         Next
     End Sub
 
-    Sub ModingAllCBOnForm_2(ByVal controll As Control)
+    Sub ModingAllCBInControl(ByVal controll As Control)
         For Each cntrl As Control In controll.Controls
             If TypeOf cntrl Is CheckBox Then
                 ModingCB(cntrl)
@@ -91,7 +91,7 @@ Module Functions
                     End If
                 End If
             End If
-            ModingAllCBOnForm_2(cntrl)
+            ModingAllCBInControl(cntrl)
         Next
     End Sub
 

@@ -27,7 +27,7 @@ Public Class TextureTests
     ''' </summary>
     Private Shared Sub Edit(ByVal el As Object, ByVal act As Action(Of FormSelectTexture))
         Modal.Answer(Of FormSelectTexture)(act)
-        el.texture = New Elements.MyClassMyPropertyEditor().EditValue(Nothing, Nothing, el.texture)
+        el.texture = New Elements.TextureEditor().EditValue(Nothing, Nothing, el.texture)
     End Sub
 
     Private Shared Function Bmp(ByVal value As String) As Size
@@ -119,7 +119,7 @@ Public Class TextureTests
         Dim sw As New StringWriter
         Dim writer As New XmlTextWriter(sw)
         Dim script() As Text.StringBuilder = {New Text.StringBuilder, New Text.StringBuilder, New Text.StringBuilder, New Text.StringBuilder}
-        App.Call(App.Main, "BuildProj_Action", el.ClassObj, writer, script)
+        App.Call(App.Main, "BuildElement", el.ClassObj, writer, script)
         writer.Flush()
         For Each pair In {"d_h", "e_t", "h_d", "t_e"}
             Assert.IsTrue(sw.ToString.Contains("<texture_" & pair(0) & ">ui_button_ordinary_" & pair(2) & "</texture_" & pair(0) & ">"), "XML lacks texture_" & pair(0) & ": " & sw.ToString)
@@ -146,7 +146,7 @@ Public Class TextureTests
                                                 f.BtnOk.PerformClick()
                                             End Sub)
         Modal.AnswerMessage(DialogResult.OK)
-        el.texture = New Elements.MyClassMyPropertyEditor().EditValue(Nothing, Nothing, el.texture)
+        el.texture = New Elements.TextureEditor().EditValue(Nothing, Nothing, el.texture)
         Assert.IsTrue(Modal.LastMessage.StartsWith("Не найдена текстура ui_common\ui_button_ordinary."), "message: " & Modal.LastMessage)
         Assert.AreEqual(old, el.texture)
         Assert.IsTrue(el.ClassObj.BackgroundImage Is img, "image changed")
