@@ -277,7 +277,7 @@ Partial Public Class Elements
                 Exit Property
             End If
 
-            Dim textes As String() = New String() {"_lt.bmp", "_b.bmp", "_rt.bmp", "_r.bmp", "_l.bmp", "_lb.bmp", "_t.bmp", "_rb.bmp"}
+            Dim partFiles As String() = New String() {"_lt.bmp", "_b.bmp", "_rt.bmp", "_r.bmp", "_l.bmp", "_lb.bmp", "_t.bmp", "_rb.bmp"}
 
             Dim file As String
             Dim need As Boolean = False
@@ -287,7 +287,7 @@ Partial Public Class Elements
             Select Case VisElement.Tag.ClassName
                 Case "SList", "SFrame" 'Если класс выбранного элемента SList или SFrame
                     need = True
-                    For Each file In textes
+                    For Each file In partFiles
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
                             ErrorNoTexture(value, VisElement.Tag.ClassName)
@@ -296,18 +296,15 @@ Partial Public Class Elements
                         End If
                     Next
                     If need Then 'Назначем текстуру
-                        Dim bf As Bitmap, g As Graphics, bImgback As Image, bImgBottom As Image, bImgTop As Image, bImgmiddleTop As Image, bImgLeft As Image, bImgRight As Image, bImgLeftBottom As Image, bImgRightBottom As Image, bImgRightTop As Image
-                        ' The variable names do not follow the drawing positions. bImgmiddleTop
-                        ' holds the _lt corner, bImgBottom holds _t and is tiled along the top
-                        ' edge, and bImgTop holds _b and is tiled along the bottom edge.
-                        bImgmiddleTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_lt.bmp"))
-                        bImgTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_b.bmp"))
+                        Dim bf As Bitmap, g As Graphics, bImgback As Image, bImgBottom As Image, bImgTop As Image, bImgLeftTop As Image, bImgLeft As Image, bImgRight As Image, bImgLeftBottom As Image, bImgRightBottom As Image, bImgRightTop As Image
+                        bImgLeftTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_lt.bmp"))
+                        bImgBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_b.bmp"))
                         bImgLeft = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_l.bmp"))
                         bImgLeftBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_lb.bmp"))
                         bImgRight = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_r.bmp"))
                         bImgRightBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_rb.bmp"))
                         bImgRightTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_rt.bmp"))
-                        bImgBottom = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_t.bmp"))
+                        bImgTop = Image.FromFile(GdiPath(FormMain.PathConfigure & "\" & value & "_t.bmp"))
                         ' _back is not in the required list above, so it is loaded only when the
                         ' file exists.
                         If IO.File.Exists(FormMain.PathConfigure & "\" & value & "_back.bmp") Then
@@ -317,20 +314,20 @@ Partial Public Class Elements
                         ' setter re-applies the texture after every resize.
                         bf = New Bitmap(CInt(VisElement.Width), CInt(VisElement.Height))
                         g = Graphics.FromImage(bf)
-                        g.DrawImage(bImgmiddleTop, New Rectangle(0, 0, bImgmiddleTop.Width, bImgmiddleTop.Height))
+                        g.DrawImage(bImgLeftTop, New Rectangle(0, 0, bImgLeftTop.Width, bImgLeftTop.Height))
 
-                        Dim y As Integer = bImgmiddleTop.Height
+                        Dim y As Integer = bImgLeftTop.Height
                         Dim x As Integer
                         ' Top edge: tiles start right of the _lt corner and the last one is
                         ' clipped where the _rt corner begins. Example: width 100, _lt 10 wide,
                         ' tile 16, _rt 12 gives a limit of 88. Full tiles go at x = 10, 26, 42,
                         ' 58, then x = 74 gets a 14-pixel slice ending at 88.
-                        For x = bImgmiddleTop.Width To bf.Width Step bImgBottom.Width
-                            If x + bImgBottom.Width > bf.Width - bImgRightTop.Width Then
-                                g.DrawImage(bImgBottom, New Rectangle(x, 0, bImgBottom.Width - (x + bImgBottom.Width - (bf.Width - bImgRightTop.Width)), bImgBottom.Height))
+                        For x = bImgLeftTop.Width To bf.Width Step bImgTop.Width
+                            If x + bImgTop.Width > bf.Width - bImgRightTop.Width Then
+                                g.DrawImage(bImgTop, New Rectangle(x, 0, bImgTop.Width - (x + bImgTop.Width - (bf.Width - bImgRightTop.Width)), bImgTop.Height))
                                 Exit For
                             Else
-                                g.DrawImage(bImgBottom, New Rectangle(x, 0, bImgBottom.Width, bImgBottom.Height))
+                                g.DrawImage(bImgTop, New Rectangle(x, 0, bImgTop.Width, bImgTop.Height))
                             End If
                         Next
                         g.DrawImage(bImgRightTop, New Rectangle(bf.Width - bImgRightTop.Width, 0, bImgRightTop.Width, bImgRightTop.Height))
@@ -362,15 +359,15 @@ Partial Public Class Elements
                             End If
                         Next
                         g.DrawImage(bImgLeftBottom, New Rectangle(0, bf.Height - bImgLeftBottom.Height, bImgLeftBottom.Width, bImgLeftBottom.Height))
-                        ' Bottom edge mirrors the top edge, between the _lb and _rb corners, using
-                        ' the _b tile held in bImgTop.
-                        For x = bImgLeftBottom.Width To bf.Width Step bImgTop.Width
-                            If x + bImgTop.Width > bf.Width - bImgRightBottom.Width Then
-                                g.DrawImage(bImgTop, New Rectangle(x, bf.Height - bImgTop.Height, bImgTop.Width - (x + bImgTop.Width - (bf.Width - bImgRightBottom.Width)), bImgTop.Height))
+                        ' Bottom edge mirrors the top edge with the _b tile, between the _lb and
+                        ' _rb corners.
+                        For x = bImgLeftBottom.Width To bf.Width Step bImgBottom.Width
+                            If x + bImgBottom.Width > bf.Width - bImgRightBottom.Width Then
+                                g.DrawImage(bImgBottom, New Rectangle(x, bf.Height - bImgBottom.Height, bImgBottom.Width - (x + bImgBottom.Width - (bf.Width - bImgRightBottom.Width)), bImgBottom.Height))
                                 Exit For
 
                             Else
-                                g.DrawImage(bImgTop, New Rectangle(x, bf.Height - bImgTop.Height, bImgTop.Width, bImgTop.Height))
+                                g.DrawImage(bImgBottom, New Rectangle(x, bf.Height - bImgBottom.Height, bImgBottom.Width, bImgBottom.Height))
                             End If
                         Next
 
@@ -378,9 +375,9 @@ Partial Public Class Elements
                         ' Smallest size that still fits both corners plus one tile. Example: _lt
                         ' 10 wide and _t tile 16 gives a minimum width of 27; _rt and _rb each 12
                         ' high give a minimum height of 25.
-                        VisElement.MinimumSize = New Size(bImgmiddleTop.Width + bImgBottom.Width + 1, bImgRightTop.Height + bImgRightBottom.Height + 1)
+                        VisElement.MinimumSize = New Size(bImgLeftTop.Width + bImgTop.Width + 1, bImgRightTop.Height + bImgRightBottom.Height + 1)
                         g.Dispose()
-                        For Each part As Image In New Image() {bImgback, bImgBottom, bImgTop, bImgmiddleTop, bImgLeft, bImgRight, bImgLeftBottom, bImgRightBottom, bImgRightTop}
+                        For Each part As Image In New Image() {bImgback, bImgTop, bImgBottom, bImgLeftTop, bImgLeft, bImgRight, bImgLeftBottom, bImgRightBottom, bImgRightTop}
                             If part IsNot Nothing Then part.Dispose()
                         Next
                         Dim oldBitmap As Image = VisElement.BackgroundImage
@@ -404,8 +401,8 @@ Partial Public Class Elements
                     End If
                     ' Buttons and check boxes need the _d, _e, _h and _t parts. Only _e is shown
                     ' on a button; a check box also keeps _h and _t.
-                    textes = New String() {"_d.bmp", "_e.bmp", "_h.bmp", "_t.bmp"}
-                    For Each file In textes
+                    partFiles = New String() {"_d.bmp", "_e.bmp", "_h.bmp", "_t.bmp"}
+                    For Each file In partFiles
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
                             ErrorNoTexture(value, VisElement.Tag.ClassName)
@@ -440,8 +437,8 @@ Partial Public Class Elements
                     Exit Property
                 Case "SEditBox", "SSpinNum", "STrackBar"
                     need = True
-                    textes = New String() {"_b.bmp", "_back.bmp", "_e.bmp"}
-                    For Each file In textes
+                    partFiles = New String() {"_b.bmp", "_back.bmp", "_e.bmp"}
+                    For Each file In partFiles
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
                             ErrorNoTexture(value, VisElement.Tag.ClassName)
@@ -460,8 +457,8 @@ Partial Public Class Elements
                     Exit Select
                 Case "SFrameLine"
                     need = True
-                    textes = New String() {"_b.bmp", "_back.bmp", "_e.bmp"}
-                    For Each file In textes
+                    partFiles = New String() {"_b.bmp", "_back.bmp", "_e.bmp"}
+                    For Each file In partFiles
                         If Not IO.File.Exists(FormMain.PathConfigure & "\" & value & file) Then
                             'Если файла нет, то выводим сообщение и прерываем процедуру назначения текстуры элеимента 
                             ErrorNoTexture(value, VisElement.Tag.ClassName)
@@ -503,13 +500,13 @@ Partial Public Class Elements
                     VisElement.MaximumSize = im.Size
                     Texture_ = value
                 Case Else
-                    Dim susURL As String = FormMain.PathConfigure & "\" & value & ".bmp"
+                    Dim texturePath As String = FormMain.PathConfigure & "\" & value & ".bmp"
                     ' An unknown texture for any other class is ignored silently, with no message
                     ' and Texture_ unchanged.
-                    If Not IO.File.Exists(susURL) Then
+                    If Not IO.File.Exists(texturePath) Then
                         Exit Property
                     End If
-                    VisElement.BackgroundImage = Image.FromFile(GdiPath(susURL))
+                    VisElement.BackgroundImage = Image.FromFile(GdiPath(texturePath))
                     ' The layout goes through None and Stretch and then back to the original value
                     ' il. The final layout is unchanged; each change only raises the control's
                     ' layout-change handling.
@@ -1216,7 +1213,6 @@ Partial Public Class Elements
             ' Tag is set before texture, because the texture setter reads Tag.ClassName.
             VisElement.Tag = Me
             point = New Point(66, 77)
-            VisElement.Tag = Me
             texture = texts(FormMain.ProjectType)
             ' Size is set after texture. The size setter then rebuilds the line texture at 200x23,
             ' which replaces any resize CorrectSize made to the image size.
@@ -1342,7 +1338,6 @@ Partial Public Class Elements
             ' texture is assigned only after this call. The check box branch of the texture setter
             ' writes to VisElement.Controls(0), so that child must exist by then.
             Functions.ModingAllCBOnForm(owner)
-            VisElement.Tag = Me
             ' For non-"COP" projects this is exactly the one value the check box branch accepts.
             texture = IIf(FormMain.ProjectType <> "COP", "ui_common\ui_checker", "ui_actor_multiplayer_game_menu\ui_inGame2_checkbox")
             Dim m As New Moving(owner)
@@ -1778,7 +1773,7 @@ Partial Public Class Elements
 
     ''' <summary>
     ''' ///////////////////////////////////////////////////////////////////////
-    ''' SFramelLine part
+    ''' SFrameLine part
     ''' ///////////////////////////////////////////////////////////
     ''' </summary>
     <TypeConverterAttribute(GetType(ExpandableObjectConverter))> _
@@ -1874,7 +1869,6 @@ Partial Public Class Elements
             AddHandler CType(VisElement.DownButton, PictureBox).MouseUp, AddressOf DownButton_Click
             AddHandler CType(VisElement.DownButton, PictureBox).MouseEnter, AddressOf DownButton_MouseEnter
             AddHandler CType(VisElement.UpButton, PictureBox).MouseEnter, AddressOf UpButton_MouseEnter
-            AddHandler CType(VisElement.DownButton, PictureBox).MouseEnter, AddressOf DownButton_MouseEnter
             AddHandler CType(VisElement.UpButton, PictureBox).MouseLeave, AddressOf UpButton_MouseLeave
             AddHandler CType(VisElement.DownButton, PictureBox).MouseLeave, AddressOf DownButton_MouseLeave
 
@@ -2135,13 +2129,13 @@ Partial Public Class Elements
 
     ''' <summary>
     ''' ///////////////////////////////////////////////////////////////////////
-    ''' STackBar  part
+    ''' STrackBar part
     ''' ///////////////////////////////////////////////////////////
     ''' </summary>
     <TypeConverterAttribute(GetType(ExpandableObjectConverter))> _
    Public Class STrackBar
         Inherits Elements
-        Private TackValue_ As Integer
+        Private TrackValue_ As Integer
         Private MaxValue As Integer
         Private MinValue As Integer
         Public Sub New(ByVal id_name As String, ByVal owner As Object, ByVal pos As Point)
@@ -2155,7 +2149,7 @@ Partial Public Class Elements
             Minimum = 0
             Maximum = 100
             text = id_name
-            TackValue_ = 50
+            TrackValue_ = 50
             owner.Controls.Add(VisElement)
             Dim m As New Moving(owner)
             m.add(VisElement)
@@ -2265,7 +2259,6 @@ Partial Public Class Elements
             ' through the size setter, which runs this class's texture override. Tag is set first
             ' because the size setter reads it.
             size = VisElement.Size
-            Dim comboSamples As New UserComboBox()
         End Sub
 
 
@@ -2327,14 +2320,12 @@ Partial Public Class Elements
 
     ''' <summary>
     ''' ///////////////////////////////////////////////////////////////////////
-    ''' Slist part
+    ''' SList part
     ''' ///////////////////////////////////////////////////////////
     ''' </summary>
     <TypeConverterAttribute(GetType(ExpandableObjectConverter))> _
     Public Class SList
         Inherits Elements
-
-        Private Texture_ As String
 
         Public Sub New(ByVal id_name As String, ByVal owner As Object, ByVal pos As Point)
             VisElement = New Panel
