@@ -108,32 +108,28 @@ Partial Public Class FormMain
                             End If
                         End If
 
-                        Dim dummy As String
+                        Dim textureName As String
                         If elclass = "SStatic" Then
                             ' DirectoryInfo.Name keeps only the last path segment, so
                             ' "ui\frames\back" becomes "back". Video statics put the "ui\" prefix
                             ' back.
-                            dummy = IIf(currControl.Video, "ui\" + New DirectoryInfo(propValue).Name, New DirectoryInfo(propValue).Name)
+                            textureName = IIf(currControl.Video, "ui\" + New DirectoryInfo(propValue).Name, New DirectoryInfo(propValue).Name)
                         Else
-                            dummy = New DirectoryInfo(propValue).Name
+                            textureName = New DirectoryInfo(propValue).Name
                         End If
 
                         ' A progress bar's texture is nested inside its own <progress> element.
                         If TypeOf (currControl) Is Elements.SProgressBar Then
                             writer.WriteStartElement("progress")
-                            writer.WriteElementString(i, dummy)
+                            writer.WriteElementString(i, textureName)
                             writer.WriteEndElement()
                         Else
-                            Dim dummy2 As Integer = If(elclass = "STabButton" OrElse elclass = "SButton", 1, 0)
+                            Dim isButton As Boolean = elclass = "STabButton" OrElse elclass = "SButton"
 
                             ' Buttons with user textures write one element per state instead of
                             ' the single texture. Empty states are left out, and folder and
                             ' extension are stripped, so "ui\btn_e.dds" becomes "btn_e".
-                            If dummy2 AndAlso currControl.UserTexture Then
-                                For Each texture As String In New Object() {currControl.texture_d, currControl.texture_e, currControl.texture_h, _
-                                                                             currControl.texture_t}
-
-                                Next
+                            If isButton AndAlso currControl.UserTexture Then
                                 If currControl.texture_d <> "" Then
                                     writer.WriteElementString("texture_d", IO.Path.GetFileNameWithoutExtension(currControl.texture_d))
                                 End If
@@ -152,7 +148,7 @@ Partial Public Class FormMain
 
                                 End If
                             Else
-                                writer.WriteElementString(i, dummy)
+                                writer.WriteElementString(i, textureName)
                             End If
                         End If
                     End If
@@ -161,7 +157,7 @@ Partial Public Class FormMain
                     ' colour either.
                     If propValue.Trim.Length <> 0 Then
                         ' TextColor holds one "r,g,b" colour per state, separated by ";".
-                        Dim tmpSt() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(";")
+                        Dim colors() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(";")
 
                         ' This order must match the order of the colours in TextColor.
                         Dim arrayColor() As String = {"e", "h", "t", "d"}
@@ -247,8 +243,8 @@ skiptextalign:
 
                         ' With several colours, the text element is closed first and the colours
                         ' go into a sibling <text_color> with e, h, t and d. At least four colours
-                        ' are then needed, or tmpSt(ucount) is out of range.
-                        If tmpSt.Length > 1 Then 'проверка мультирежима (несколько режимов у элемента)
+                        ' are then needed, or colors(ucount) is out of range.
+                        If colors.Length > 1 Then 'проверка мультирежима (несколько режимов у элемента)
 
                             If elclass = "SEditBox" Then
                                 ' The edit box's own text is not exported; only its font and
@@ -261,11 +257,11 @@ skiptextalign:
                             writer.WriteEndElement()
                             writer.WriteStartElement("text_color")
                             For ucount = 0 To arrayColor.Length - 1
-                                Dim tmpCount() As String = tmpSt(ucount).Split(",")
+                                Dim rgb() As String = colors(ucount).Split(",")
                                 writer.WriteStartElement(arrayColor(ucount))
-                                writer.WriteAttributeString("r", tmpCount(0))
-                                writer.WriteAttributeString("g", tmpCount(1))
-                                writer.WriteAttributeString("b", tmpCount(2))
+                                writer.WriteAttributeString("r", rgb(0))
+                                writer.WriteAttributeString("g", rgb(1))
+                                writer.WriteAttributeString("b", rgb(2))
                                 writer.WriteEndElement()
                             Next
                             writer.WriteEndElement()
@@ -274,11 +270,11 @@ skiptextalign:
 
                             ' A single colour becomes attributes of the text element itself, so it
                             ' must be written before WriteString.
-                            Dim tmpCount() As String = tmpSt(0).Split(",")
+                            Dim rgb() As String = colors(0).Split(",")
                             'писать текст для не комбобоксных элементов
-                            writer.WriteAttributeString("r", tmpCount(0))
-                            writer.WriteAttributeString("g", tmpCount(1))
-                            writer.WriteAttributeString("b", tmpCount(2))
+                            writer.WriteAttributeString("r", rgb(0))
+                            writer.WriteAttributeString("g", rgb(1))
+                            writer.WriteAttributeString("b", rgb(2))
                             If elclass = "SStatic" Then
                                 writer.WriteAttributeString("complex_mode", BoolToNum(CBool(ReadWriteProperty(1, "complex_mode", currControl, Nothing))))
                             End If
@@ -295,13 +291,13 @@ skiptextalign:
                     End If
                 ElseIf i = "TextColor" AndAlso elclass = "SComboBox" Then
                     ' Only the first colour is written, and only as state "e".
-                    Dim tmpSt() As String = propValue.Split(";")
+                    Dim colors() As String = propValue.Split(";")
                     writer.WriteStartElement("text_color")
                     writer.WriteStartElement("e")
-                    Dim tmpCount() As String = tmpSt(0).Split(",")
-                    writer.WriteAttributeString("r", tmpCount(0))
-                    writer.WriteAttributeString("g", tmpCount(1))
-                    writer.WriteAttributeString("b", tmpCount(2))
+                    Dim rgb() As String = colors(0).Split(",")
+                    writer.WriteAttributeString("r", rgb(0))
+                    writer.WriteAttributeString("g", rgb(1))
+                    writer.WriteAttributeString("b", rgb(2))
                     writer.WriteEndElement()
                     writer.WriteEndElement()
 
@@ -311,7 +307,7 @@ skiptextalign:
                     If propValue <> "none" Then writer.WriteElementString("sound_h", propValue)
                 ElseIf i = "ItemHeight" Then 'combobox
 
-                    Dim tmpSt() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(";")(0).Split(",")
+                    Dim rgb() As String = ReadWriteProperty(1, "TextColor", currControl, Nothing).Split(";")(0).Split(",")
                     ' Closes the element opened above and opens a second one with the same name,
                     ' inset inside it. A frame at 100,50 sized 200x30 gives 105,55 sized 190x23.
                     ' The end-of-element logic below then applies to this second element.
@@ -329,9 +325,9 @@ skiptextalign:
 
                     writer.WriteStartElement("font")
                     writer.WriteAttributeString("font", ReadWriteProperty(1, "TextFont", currControl, Nothing))
-                    writer.WriteAttributeString("r", tmpSt(0))
-                    writer.WriteAttributeString("g", tmpSt(1))
-                    writer.WriteAttributeString("b", tmpSt(2))
+                    writer.WriteAttributeString("r", rgb(0))
+                    writer.WriteAttributeString("g", rgb(1))
+                    writer.WriteAttributeString("b", rgb(2))
                     writer.WriteEndElement()
 
                 End If

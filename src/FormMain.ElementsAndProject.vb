@@ -7,7 +7,6 @@ Imports Microsoft.Win32
 Imports Microsoft.VisualBasic
 Imports WindowsApplication1.Global_defines
 Imports WindowsApplication1.Functions
-Imports WindowsApplication1.Variables
 Imports WindowsApplication1.Elements
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
@@ -103,8 +102,7 @@ Partial Public Class FormMain
     End Function
 
     Private Sub DeleteElement()
-        ' MouseRightClickedElement must be set, have a parent, and carry a wrapper in Tag.
-        Dim elName As String = MouseRightClickedElement.Tag.ClassName 'имя объекта
+        ' MouseRightClickedElement must be set and have a parent.
         MouseRightClickedElement.Parent.Controls.Remove(MouseRightClickedElement)
         MouseRightClickedElement.Dispose()
         ' Cleared so the grid does not keep showing the disposed element's wrapper.

@@ -45,20 +45,20 @@ Partial Public Class FormMain
             If type = 1 Then
                 Return (ElementClass.TextAlign).ToString
             Else
-                Dim talign As ContentAlignment, s = CStr(value)
-                If s = "TopLeft" Then talign = ContentAlignment.TopLeft _
-                   Else If s = "TopCenter" Then talign = ContentAlignment.TopCenter _
-                   Else If s = "TopRight" Then talign = ContentAlignment.TopRight _
-                   Else If s = "MiddleLeft" Then talign = ContentAlignment.MiddleLeft _
-                   Else If s = "MiddleRight" Then talign = ContentAlignment.MiddleRight _
-                   Else If s = "MiddleCenter" Then talign = ContentAlignment.MiddleCenter _
-                   Else If s = "BottomLeft" Then talign = ContentAlignment.BottomLeft _
-                   Else If s = "BottomCenter" Then talign = ContentAlignment.BottomCenter _
-                   Else If s = "BottomRight" Then talign = ContentAlignment.BottomRight
+                Dim talign As ContentAlignment
+                If value = "TopLeft" Then talign = ContentAlignment.TopLeft _
+                   Else If value = "TopCenter" Then talign = ContentAlignment.TopCenter _
+                   Else If value = "TopRight" Then talign = ContentAlignment.TopRight _
+                   Else If value = "MiddleLeft" Then talign = ContentAlignment.MiddleLeft _
+                   Else If value = "MiddleRight" Then talign = ContentAlignment.MiddleRight _
+                   Else If value = "MiddleCenter" Then talign = ContentAlignment.MiddleCenter _
+                   Else If value = "BottomLeft" Then talign = ContentAlignment.BottomLeft _
+                   Else If value = "BottomCenter" Then talign = ContentAlignment.BottomCenter _
+                   Else If value = "BottomRight" Then talign = ContentAlignment.BottomRight
                 ' SEditBox elements take the HorizontalAlignment name they were saved with, and
                 ' every other element takes the ContentAlignment. Names must match exactly and are
                 ' case-sensitive. An unmatched name leaves talign at its default value of 0.
-                ElementClass.TextAlign = If(ElementClass.ClassName = "SEditBox", [Enum].Parse(GetType(HorizontalAlignment), s), CObj(talign))
+                ElementClass.TextAlign = If(ElementClass.ClassName = "SEditBox", [Enum].Parse(GetType(HorizontalAlignment), value), CObj(talign))
             End If
         ElseIf prop = "callbacks" Then
             If type = 1 Then Return ElementClass.callbacks Else ElementClass.callbacks = value
