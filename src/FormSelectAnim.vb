@@ -1,7 +1,7 @@
 Public Class FormSelectAnim
     'Переменная содержащая координаты указателя при перемещении формы
-    Private a As Integer
-    Private b As Integer
+    Private OffsetX As Integer
+    Private OffsetY As Integer
     Public SelectedValue As String
     Public SelectedValueOld As String
     Private FullBM As Bitmap
@@ -12,12 +12,12 @@ Public Class FormSelectAnim
     'перемещение формы за указатель
     Private Sub FormSelectAnim_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles Me.MouseDown
         ' Offset of the pointer from the form corner, used while dragging.
-        a = MousePosition.X - Me.Location.X
-        b = MousePosition.Y - Me.Location.Y
+        OffsetX = MousePosition.X - Me.Location.X
+        OffsetY = MousePosition.Y - Me.Location.Y
     End Sub
 
     Private Sub FormSelectAnim_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-        Functions.MoveObject(e, a, b, sender)
+        Functions.MoveObject(e, OffsetX, OffsetY, sender)
     End Sub
 
     Public Sub Run()

@@ -126,8 +126,7 @@ Public Class LightAnim
         Me.tmr.Stop()
         Me.tmr.Dispose()
         TransUp = False
-        ' Speed is an Integer, so Nothing sets it to 0.
-        Speed = Nothing
+        Speed = 0
     End Sub
 
     Private Sub Timer_asus_logo_01(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -28,7 +28,6 @@ Public Class UserComboBox
         Next
         _Panel.Controls.Clear()
         Dim Index As Integer
-        Dim Last As Label
         For Each s As String In str
             Dim lbl As New Label
             lbl.ForeColor = Color.White
@@ -36,7 +35,6 @@ Public Class UserComboBox
             ' height are reached through AutoScroll.
             lbl.Location = New Point(1, 20 * Index)
             lbl.Text = s
-            Last = lbl
             AddHandler lbl.MouseClick, AddressOf Me.lbl_MouseClick
             AddHandler lbl.MouseEnter, AddressOf Me.lbl_MouseEnter
             AddHandler lbl.MouseLeave, AddressOf Me.lbl_MouseLeave

@@ -142,8 +142,6 @@ Public Class UserProgressBar
             Dim FillBrush As Brush
             If FillStyle = FillStyleEnum.Solid OrElse ProgressTexture Is Nothing Then
                 FillBrush = New SolidBrush(FillColor)
-            ElseIf ProgressOrientation = OrientationEnum.Horisontal Then
-                FillBrush = New TextureBrush(ProgressTexture)
             Else
                 FillBrush = New TextureBrush(ProgressTexture)
             End If

@@ -244,23 +244,23 @@ Module Functions
 
         End With
     End Sub
-    Private Function GetImgForRB(ByVal cb As Control, ByVal prefix As String) As Image
+    Private Function GetImgForRB(ByVal rb As Control, ByVal prefix As String) As Image
         Select Case prefix
             Case "e"
-                If TypeOf cb.Tag Is Elements Then
-                    Return cb.Tag.img_e
+                If TypeOf rb.Tag Is Elements Then
+                    Return rb.Tag.img_e
                 Else
                     Return My.Resources.ui_radio_e
                 End If
             Case "h"
-                If TypeOf cb.Tag Is Elements Then
-                    Return cb.Tag.img_h
+                If TypeOf rb.Tag Is Elements Then
+                    Return rb.Tag.img_h
                 Else
                     Return My.Resources.ui_radio_h
                 End If
             Case "t"
-                If TypeOf cb.Tag Is Elements Then
-                    Return cb.Tag.img_t
+                If TypeOf rb.Tag Is Elements Then
+                    Return rb.Tag.img_t
                 Else
                     Return My.Resources.ui_radio_t
                 End If
@@ -390,9 +390,9 @@ Module Functions
     End Sub
 
     Sub PlaySoundStream(ByVal sound As String)
-        Dim ff As New SoundPlayer
-        ff.Stream = My.Resources.ResourceManager.GetStream(sound)
+        Dim player As New SoundPlayer
+        player.Stream = My.Resources.ResourceManager.GetStream(sound)
         ' Play returns at once and the sound plays in the background.
-        ff.Play()
+        player.Play()
     End Sub
 End Module
