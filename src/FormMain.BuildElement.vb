@@ -333,17 +333,10 @@ skiptextalign:
                 End If
 
             Next
-            'проверка на размещение подэлементов
-            ucount = el.Controls.Count
-            For Each k In el.Controls
-                If TypeOf (k) Is Windows.Forms.Label Then ucount -= 1
-            Next
             Console.WriteLine("на входе: " + el.Name)
             Console.WriteLine("el.Controls.Count = " & el.Controls.Count & " >>  это чек: " & CStr(TypeOf (el) Is Windows.Forms.CheckBox))
-            ' These controls are closed at once even if they hold child controls; any other
-            ' control stays open while it has non-label children.
-            If ucount = 0 OrElse TypeOf (el) Is Windows.Forms.CheckBox OrElse TypeOf (el) Is Windows.Forms.RadioButton OrElse _
-                TypeOf (el.Tag) Is Elements.SSpinNum OrElse TypeOf (el.Tag) Is Elements.STrackBar Then
+            'проверка на размещение подэлементов
+            If Not StaysOpen(el) Then
                 writer.WriteEndElement()
                 Console.WriteLine("удалили ")
             End If

@@ -100,20 +100,27 @@ Partial Public Class FormMain
 
 #Region "Построение"
     ''' <summary>
+    ''' Whether el's XML element stays open after its properties, for the elements inside it: it
+    ''' holds controls other than labels. Check boxes, radio buttons, spins and track bars are
+    ''' closed at once, as their inner controls are their own parts.
+    ''' </summary>
+    Private Function StaysOpen(ByVal el As Control) As Boolean
+        If TypeOf el Is CheckBox OrElse TypeOf el Is RadioButton OrElse _
+           TypeOf el.Tag Is Elements.SSpinNum OrElse TypeOf el.Tag Is Elements.STrackBar Then Return False
+        Return el.Controls.Cast(Of Control)().Any(Function(c) Not TypeOf c Is Windows.Forms.Label)
+    End Function
+
+    ''' <summary>
     ''' Lists in ElementsTree the element children of an element that stays open in the XML, and
     ''' adds its script lines: its xml:Init call in section 0 and, for each callback, a Register line
     ''' (section 3), an AddCallback line (section 1) and an empty handler (section 2).
     ''' </summary>
     Private Sub AppendScript(ByVal el As Control, ByVal ScriptString() As StringBuilder)
-        Dim children As New ArrayList
-        Dim notLabels As Integer
-        For Each child As Control In el.Controls
-            If TypeOf child Is Windows.Forms.Label Then Continue For
-            notLabels += 1
-            If TypeOf child.Tag Is Elements Then children.Add(child.Name)
-        Next
-        If notLabels > 0 AndAlso Not (TypeOf el Is CheckBox OrElse TypeOf el Is RadioButton OrElse _
-                                       TypeOf el.Tag Is Elements.SSpinNum OrElse TypeOf el.Tag Is Elements.STrackBar) Then
+        If StaysOpen(el) Then
+            Dim children As New ArrayList
+            For Each child As Control In el.Controls
+                If TypeOf child.Tag Is Elements AndAlso Not TypeOf child Is Windows.Forms.Label Then children.Add(child.Name)
+            Next
             ElementsTree(el.Name) = children
         End If
 
